@@ -1,0 +1,57 @@
+Partial Class FRMDIGEDI
+    Inherits SytaVan.FRM__CHIL
+
+    Public WithEvents tlbGenerafile As NTSBarButtonItem
+    Public WithEvents tlbAssegnaricevuta As NTSBarButtonItem
+    Public WithEvents tlbStampaPDF As NTSBarButtonItem
+    Public WithEvents grDich As NTSGrid
+    Public WithEvents grvDich As NTSGridView
+    Public WithEvents xx_seleziona As NTSGridColumn
+    Public WithEvents codditt As NTSGridColumn
+    Public WithEvents di_tipo As NTSGridColumn
+    Public WithEvents di_conto As NTSGridColumn
+    Public WithEvents di_tipodich As NTSGridColumn
+    Public WithEvents di_desope As NTSGridColumn
+    Public WithEvents di_dataemis As NTSGridColumn
+    Public WithEvents di_numero As NTSGridColumn
+    Public WithEvents di_datascad As NTSGridColumn
+    Public WithEvents di_anno As NTSGridColumn
+    Public WithEvents di_datarevoca As NTSGridColumn
+    Public WithEvents di_revocata As NTSGridColumn
+    Public WithEvents di_clinum As NTSGridColumn
+    Public WithEvents di_clidata As NTSGridColumn
+    Public WithEvents xx_conto As NTSGridColumn
+    Public WithEvents fmTipo As NTSGroupBox
+    Public WithEvents opFornitore As NTSRadioButton
+    Public WithEvents opCliente As NTSRadioButton
+    Public WithEvents fmAnno As NTSGroupBox
+    Public WithEvents edAnno As NTSTextBoxNum
+    Public WithEvents fmFiltri As NTSGroupBox
+    Public WithEvents pnGrid As NTSPanel
+    Public WithEvents di_datainval As NTSGridColumn
+    Public WithEvents di_impmaxplaf As NTSGridColumn
+    Public WithEvents di_chiusa As NTSGridColumn
+    Public WithEvents di_integr As NTSGridColumn
+    Public WithEvents di_statustel As NTSGridColumn
+    Public WithEvents di_idtel As NTSGridColumn
+    Public WithEvents di_prottel As NTSGridColumn
+    Public WithEvents di_rictel As NTSGridColumn
+    Public WithEvents di_desmerce As NTSGridColumn
+    Public WithEvents fmTelematico As NTSGroupBox
+    Public WithEvents lbDesidinvio As NTSLabel
+    Public WithEvents cbStato As NTSComboBox
+    Public WithEvents lbStatotel As NTSLabel
+    Public WithEvents edIdinvio As NTSTextBoxNum
+    Public WithEvents lbIdinvio As NTSLabel
+    Public WithEvents fmIntegr As NTSGroupBox
+    Public WithEvents opTutte As NTSRadioButton
+    Public WithEvents opInt As NTSRadioButton
+    Public WithEvents opNoint As NTSRadioButton
+    Public WithEvents xx_tpsogiva As NTSGridColumn
+    Public WithEvents tlbInverti As NTSBarMenuItem
+    Public WithEvents xx_filedic As NTSGridColumn
+    Public WithEvents xx_pariva As NTSGridColumn
+    Public WithEvents di_filedic As NTSGridColumn
+    Public WithEvents tlbFile As NTSBarButtonItem
+    Public WithEvents tlbAnagrafica As NTSBarMenuItem
+End Class
