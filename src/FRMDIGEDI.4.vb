@@ -195,7 +195,7 @@ Partial Public Class FRMDIGEDI
                                   NTSCStr(drDichint("di_conto")) & ".pdf"
 
         '--- Protocollo di invio dichiarazione telematica univoco su tutto il file 
-        drDichint("di_prottel") = Right("".PadLeft(23, "0"c) & NTSCStr(nProtocolloTel), 23)
+        drDichint("di_prottel") = Strings.Right("".PadLeft(23, "0"c) & NTSCStr(nProtocolloTel), 23)
         drDichint("di_rictel") = DBNull.Value
 
         If Not oCleGedi.Salva(False, nErrorVett) Then
@@ -287,7 +287,7 @@ Partial Public Class FRMDIGEDI
       If oCleGedi.bAsriSpezza Then
         bSplit = True
         ' The extension test ignores case and looks only at the last 4 characters of the path.
-        If Not LCase(Right(oCleGedi.strAsriFileric, 4)) = ".pdf" Then
+        If Not LCase(Strings.Right(oCleGedi.strAsriFileric, 4)) = ".pdf" Then
           oApp.MsgBoxErr(oApp.Tr(Me, 129972961544897598, "ATTENZIONE" & vbCrLf & "Il file ricevuta telematico non è un PDF, per cui non sarà spezzato."))
           bSplit = False
         End If
@@ -311,12 +311,12 @@ Partial Public Class FRMDIGEDI
           nProtOld = nProtOld + 1
           ' Renumbering appends a 6-digit sequence to the receipt protocol. For example, the 3rd
           ' row gets strAsriProtocollo & "000003". The sequence follows the selection order.
-          drDichint("di_prottel") = oCleGedi.strAsriProtocollo & Right("000000" & NTSCStr(nProtOld), 6)
+          drDichint("di_prottel") = oCleGedi.strAsriProtocollo & Strings.Right("000000" & NTSCStr(nProtOld), 6)
         Else
           ' Without renumbering, the last 6 characters of the current di_prottel are kept. For a
           ' 23-digit protocol from generation, that is the zero-padded counter. If the value is
           ' shorter than 6 characters, all of it is kept.
-          drDichint("di_prottel") = oCleGedi.strAsriProtocollo & Right(NTSCStr(drDichint("di_prottel")), 6)
+          drDichint("di_prottel") = oCleGedi.strAsriProtocollo & Strings.Right(NTSCStr(drDichint("di_prottel")), 6)
         End If
         If oCleGedi.bAsriSpezza Then
           If Not bSplit Then

@@ -1,0 +1,3 @@
+Public Class CLEDIGEDI
+  Inherits CLE__BASN
+End Class

@@ -1,0 +1,3 @@
+Public Class CLE__APP
+  Public ErrorLogDir As String = ""
+End Class

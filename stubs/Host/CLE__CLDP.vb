@@ -1,0 +1,2 @@
+Public Class CLE__CLDP
+End Class

@@ -1,0 +1,2 @@
+Public Class CLE__ZIP
+End Class

@@ -1,0 +1,2 @@
+Public Class CLN__STD
+End Class

@@ -1,0 +1,3 @@
+Public Class FRM__CHIL
+  Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,4 @@
+Public Module HostMain
+  Public Sub Main()
+  End Sub
+End Module
