@@ -182,13 +182,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
         AddHandler Dgv.CurrentCellChanged, Sub()
                                              If Dgv.CurrentCell IsNot Nothing Then m_Focused = Columns.FirstOrDefault(Function(c) c.DgvCol Is Dgv.Columns(Dgv.CurrentCell.ColumnIndex))
                                            End Sub
-        AddHandler Dgv.CurrentCellDirtyStateChanged, Sub()
-                                                       If TypeOf Dgv.CurrentCell Is DataGridViewCheckBoxCell Then Dgv.CommitEdit(DataGridViewDataErrorContexts.Commit)
-                                                     End Sub
+        AddHandler Dgv.CellFormatting, AddressOf Dgv_CellFormatting
+        AddHandler Dgv.CellPainting, AddressOf Dgv_CellPainting
+        AddHandler Dgv.CellClick, Sub(s, e) ToggleCheck(e.RowIndex, e.ColumnIndex)
+        AddHandler Dgv.KeyDown, Sub(s, e)
+                                  If e.KeyCode = Keys.Space AndAlso Dgv.CurrentCell IsNot Nothing Then ToggleCheck(Dgv.CurrentCell.RowIndex, Dgv.CurrentCell.ColumnIndex)
+                                End Sub
         AddHandler Dgv.CellValueChanged, Sub()
                                            If Not m_Busy Then m_Dirty = True
                                          End Sub
-        AddHandler Dgv.RowValidating, AddressOf Dgv_RowValidating
         AddHandler Dgv.DataError, Sub(s, e) e.ThrowException = False
         RebuildColumns()
       End Set
@@ -226,11 +228,28 @@ Namespace DevExpress.XtraGrid.Views.Grid
       If Not m_Busy Then CheckFocusedRow()
     End Sub
 
-    ''' <summary>Raises the focused-row change when the focused row (index or object) differs from the last one.</summary>
+    ''' <summary>On a move to another row: an edited row that is left raises the before-update (Allow = False moves
+    ''' back to it); then the focused-row change is raised.</summary>
     Private Sub CheckFocusedRow()
       Dim h As Integer = FocusedRowHandle
-      Dim r As Object = If(h >= 0, If(CObj(GetDataRow(h)), Bs(h)), Nothing)
+      Dim r As Object = RowObject(h)
       If h = m_PrevHandle AndAlso r Is m_PrevRow Then Return
+      If m_Dirty AndAlso m_PrevRow IsNot Nothing AndAlso RowObject(m_PrevHandle) Is m_PrevRow Then
+        m_Dirty = False
+        Dim a As New RowAllowEventArgs(m_PrevHandle)
+        m_Busy = True
+        Try
+          Bs.EndEdit()
+          OnBeforeRowUpdate(a)
+          If Not a.Allow Then
+            m_Dirty = True
+            Bs.Position = m_PrevHandle
+            Return
+          End If
+        Finally
+          m_Busy = False
+        End Try
+      End If
       Dim e As New FocusedRowChangedEventArgs(m_PrevHandle, h)
       m_PrevHandle = h
       m_PrevRow = r
@@ -242,17 +261,48 @@ Namespace DevExpress.XtraGrid.Views.Grid
       End Try
     End Sub
 
-    Private Sub Dgv_RowValidating(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
-      If m_Busy OrElse Not m_Dirty OrElse Bs Is Nothing Then Return
-      m_Busy = True
-      Try
-        Bs.EndEdit()
-        Dim a As New RowAllowEventArgs(e.RowIndex)
-        OnBeforeRowUpdate(a)
-        If a.Allow Then m_Dirty = False Else e.Cancel = True
-      Finally
-        m_Busy = False
-      End Try
+    Private Function RowObject(ByVal h As Integer) As Object
+      If h < 0 OrElse Bs Is Nothing OrElse h >= Bs.Count Then Return Nothing
+      Return If(CObj(GetDataRow(h)), Bs(h))
+    End Function
+
+    ''' <summary>Combo cells show the display member of their value.</summary>
+    Private Sub Dgv_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+      Dim cd As DataGridViewComboBoxColumn = TryCast(Dgv.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
+      Dim t As DataTable = If(cd Is Nothing, Nothing, TryCast(cd.DataSource, DataTable))
+      If t Is Nothing OrElse e.Value Is Nothing Then Return
+      For Each x As DataRow In t.Rows
+        If x(cd.ValueMember).ToString() = e.Value.ToString() Then
+          e.Value = x(cd.DisplayMember).ToString()
+          e.FormattingApplied = True
+        End If
+      Next
+    End Sub
+
+    ''' <summary>Check cells are drawn as a box ticked when the value is the column's checked value.</summary>
+    Private Sub Dgv_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
+      If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+      Dim c As GridColumn = ColumnOf(e.ColumnIndex)
+      If c Is Nothing OrElse c.CheckValues Is Nothing Then Return
+      e.PaintBackground(e.ClipBounds, True)
+      Dim r As New Rectangle(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2, 13, 13)
+      ControlPaint.DrawCheckBox(e.Graphics, r, If(Object.Equals(If(e.Value, "").ToString(), c.CheckValues(0)), ButtonState.Checked, ButtonState.Normal) Or ButtonState.Flat)
+      e.Handled = True
+    End Sub
+
+    Private Function ColumnOf(ByVal colIndex As Integer) As GridColumn
+      If colIndex < 0 Then Return Nothing
+      Return Columns.FirstOrDefault(Function(x) x.DgvCol Is Dgv.Columns(colIndex))
+    End Function
+
+    ''' <summary>Switches an editable check cell between the column's checked and unchecked values.</summary>
+    Private Sub ToggleCheck(ByVal rowIndex As Integer, ByVal colIndex As Integer)
+      Dim c As GridColumn = ColumnOf(colIndex)
+      If rowIndex < 0 OrElse c Is Nothing OrElse c.CheckValues Is Nothing OrElse Not (CanEdit() AndAlso c.CanEdit()) Then Return
+      Dim cur As Object = GetRowCellValue(rowIndex, c)
+      SetRowCellValue(rowIndex, c, c.CheckValues(If(Object.Equals(If(cur, "").ToString(), c.CheckValues(0)), 1, 0)))
+      m_Dirty = True
+      Dgv.InvalidateCell(colIndex, rowIndex)
     End Sub
 
     Protected Overridable Sub OnFocusedRowChanged(ByVal e As FocusedRowChangedEventArgs)
@@ -289,7 +339,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Return Bs.Position
       End Get
       Set(ByVal value As Integer)
-        If Bs IsNot Nothing Then Bs.Position = value
+        If Bs Is Nothing Then Return
+        If Dgv IsNot Nothing AndAlso Dgv.IsCurrentCellInEditMode Then Dgv.EndEdit()
+        Bs.Position = value
       End Set
     End Property
 
@@ -398,7 +450,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
       d.HeaderText = c.Caption
       d.DataPropertyName = c.FieldName
       If c.Width > 0 Then d.Width = c.Width
-      d.ReadOnly = Not (CanEdit() AndAlso c.CanEdit())
+      ' Check cells are toggled by the view itself.
+      d.ReadOnly = c.CheckValues IsNot Nothing OrElse Not (CanEdit() AndAlso c.CanEdit())
       d.Visible = c.Visible
     End Sub
 
@@ -450,6 +503,8 @@ Namespace DevExpress.XtraGrid.Columns
     Public ReadOnly Property OptionsFilter As New ColumnOptions
     Friend View As GridView
     Friend DgvCol As DataGridViewColumn
+    ''' <summary>Checked and unchecked values of a check column; Nothing for other columns.</summary>
+    Protected Friend CheckValues As String()
     Private m_Caption As String = ""
     Private m_Width As Integer
     Private m_VisibleIndex As Integer = -1

@@ -126,7 +126,6 @@ Public Class NTSGridColumn
   Private m_Kind As String = ""
   Private m_Format As String = ""
   Private m_MaxLen As Integer
-  Private m_Chk, m_Unchk As String
   Private m_Table As DataTable
   Private m_Display, m_Value As String
 
@@ -146,8 +145,6 @@ Public Class NTSGridColumn
 
   Protected Overrides Function CreateDgvColumn() As DataGridViewColumn
     Select Case m_Kind
-      Case "CHK"
-        Return New DataGridViewCheckBoxColumn With {.TrueValue = m_Chk, .FalseValue = m_Unchk}
       Case "CMB"
         Return New DataGridViewComboBoxColumn With {.DataSource = m_Table, .DisplayMember = m_Display, .ValueMember = m_Value,
           .DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
@@ -161,6 +158,7 @@ Public Class NTSGridColumn
 
   Private Sub SetEditor(ByVal strKind As String, Optional ByVal strFormat As String = "", Optional ByVal nMaxLen As Integer = 0)
     m_Kind = strKind
+    If strKind <> "CHK" Then CheckValues = Nothing
     m_Format = strFormat
     m_MaxLen = nMaxLen
     EditorChanged()
@@ -179,8 +177,7 @@ Public Class NTSGridColumn
     SetEditor("DATA", "d")
   End Sub
   Public Sub NTSSetParamCHK(ByVal oMenu As CLE__MENU, ByVal strTitle As String, ByVal strChecked As String, ByVal strUnchecked As String)
-    m_Chk = strChecked
-    m_Unchk = strUnchecked
+    CheckValues = {strChecked, strUnchecked}
     SetEditor("CHK")
   End Sub
   Public Sub NTSSetParamCMB(ByVal oMenu As CLE__MENU, ByVal strTitle As String, ByVal dtValues As DataTable, ByVal strDisplay As String, ByVal strValue As String)
