@@ -159,7 +159,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Private Dgv As DataGridView
     Private Bs As BindingSource
     Private m_Enabled As Boolean = True
-    Private m_Dirty, m_Busy, m_InEvent As Boolean
+    Private m_Dirty, m_Busy, m_InEvent, m_DgvMoving As Boolean
     Private m_PrevHandle As Integer = InvalidRowHandle
     Private m_PrevRow As Object
     Private m_Focused As GridColumn
@@ -179,7 +179,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         If value Is m_Grid Then Return
         m_Grid = value
         Dgv = value.Dgv
+        AddHandler Dgv.RowLeave, Sub() m_DgvMoving = True
         AddHandler Dgv.CurrentCellChanged, Sub()
+                                             m_DgvMoving = False
                                              If Dgv.CurrentCell IsNot Nothing Then m_Focused = Columns.FirstOrDefault(Function(c) c.DgvCol Is Dgv.Columns(Dgv.CurrentCell.ColumnIndex))
                                            End Sub
         AddHandler Dgv.CellFormatting, AddressOf Dgv_CellFormatting
@@ -225,7 +227,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Sub
 
     Private Sub Bs_Changed(ByVal sender As Object, ByVal e As EventArgs)
-      If Not m_Busy Then CheckFocusedRow()
+      If m_Busy Then Return
+      ' A move made by the DataGridView is handled once it has finished moving.
+      If m_DgvMoving AndAlso Dgv.IsHandleCreated Then
+        Dgv.BeginInvoke(New Action(AddressOf CheckFocusedRow))
+      Else
+        CheckFocusedRow()
+      End If
     End Sub
 
     ''' <summary>On a move to another row: an edited row that is left raises the before-update (Allow = False moves
