@@ -71,9 +71,13 @@ Namespace DevExpress.XtraEditors.Repository
         If t IsNot Nothing Then t.MaxLength = If(value > 0, value, 32767)
       End Set
     End Property
+    ''' <summary>True between BeginInit and EndInit: the owner raises no change events.</summary>
+    Friend IsLoading As Boolean
     Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+      IsLoading = True
     End Sub
     Public Sub EndInit() Implements ISupportInitialize.EndInit
+      IsLoading = False
     End Sub
   End Class
 End Namespace
@@ -125,6 +129,9 @@ Namespace DevExpress.XtraEditors
         Checked = CBool(If(value, False))
       End Set
     End Property
+    Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
+      If Not Properties.IsLoading Then MyBase.OnCheckedChanged(e)
+    End Sub
   End Class
 
   Public Class ComboBoxEdit

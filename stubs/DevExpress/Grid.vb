@@ -179,7 +179,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         If value Is m_Grid Then Return
         m_Grid = value
         Dgv = value.Dgv
-        AddHandler Dgv.RowLeave, Sub() m_DgvMoving = True
+        AddHandler Dgv.RowLeave, Sub() m_DgvMoving = Dgv.ContainsFocus
+        AddHandler Dgv.Leave, Sub() m_DgvMoving = False
         AddHandler Dgv.CurrentCellChanged, Sub()
                                              m_DgvMoving = False
                                              If Dgv.CurrentCell IsNot Nothing Then m_Focused = Columns.FirstOrDefault(Function(c) c.DgvCol Is Dgv.Columns(Dgv.CurrentCell.ColumnIndex))
@@ -409,15 +410,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Protected Overridable Function CanInsert() As Boolean
       Return m_Enabled AndAlso OptionsView.NewItemRowPosition <> NewItemRowPosition.None
     End Function
-    Protected Overridable Function CanDelete() As Boolean
-      Return False
-    End Function
 
     ''' <summary>Applies the view's and the columns' editability, visibility and order to the DataGridView.</summary>
     Protected Sub ApplyEdit()
       If Dgv Is Nothing Then Return
       Dgv.AllowUserToAddRows = CanInsert()
-      Dgv.AllowUserToDeleteRows = CanDelete()
       For Each c As GridColumn In Columns
         ApplyColumn(c)
       Next

@@ -13,7 +13,7 @@ Public Class NTSGridView
   Public Property NTSMenuContext As Object
   Private m_Menu As CLE__MENU
   Private m_Title As String = ""
-  Private m_Insert, m_Update, m_Delete As Boolean
+  Private m_Insert, m_Update As Boolean
 
   Public Property NTSAllowInsert As Boolean
     Get
@@ -34,23 +34,12 @@ Public Class NTSGridView
     End Set
   End Property
   Public Property NTSAllowDelete As Boolean
-    Get
-      Return m_Delete
-    End Get
-    Set(ByVal value As Boolean)
-      m_Delete = value
-      ApplyEdit()
-    End Set
-  End Property
 
   Protected Overrides Function CanEdit() As Boolean
     Return MyBase.CanEdit() AndAlso m_Update
   End Function
   Protected Overrides Function CanInsert() As Boolean
     Return MyBase.CanInsert() AndAlso m_Insert
-  End Function
-  Protected Overrides Function CanDelete() As Boolean
-    Return Enabled AndAlso m_Delete
   End Function
 
   Protected Overrides Sub OnFocusedRowChanged(ByVal e As FocusedRowChangedEventArgs)
@@ -85,9 +74,9 @@ Public Class NTSGridView
     Return MessageBox.Show("Salvare le modifiche?", m_Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
   End Function
 
-  ''' <summary>Deletes the current row of the binding source; True when done.</summary>
+  ''' <summary>Deletes the current row of the binding source when NTSAllowDelete; True when done.</summary>
   Public Function NTSDeleteRigaCorrente(ByVal dc As BindingSource, ByVal bAsk As Boolean, ByVal oParam As Object) As Boolean
-    If dc Is Nothing OrElse dc.Current Is Nothing Then Return False
+    If Not NTSAllowDelete OrElse dc Is Nothing OrElse dc.Current Is Nothing Then Return False
     If bAsk AndAlso Ask("Cancellare la riga corrente?") <> DialogResult.Yes Then Return False
     CancelEdit()
     dc.RemoveCurrent()
