@@ -83,11 +83,19 @@ Namespace DevExpress.XtraEditors.Repository
 End Namespace
 
 Namespace DevExpress.XtraEditors
-  ''' <summary>Text editor: EditValue is the text; OldEditValue the text it had when it got the focus.</summary>
+  ''' <summary>Text editor: EditValue is the text; OldEditValue the text it had when it got the focus, else the text.</summary>
   Public Class TextEdit
     Inherits TextBox
     Public ReadOnly Property Properties As RepositoryItem
+    Private m_Old As Object
     Public Property OldEditValue As Object
+      Get
+        Return If(m_Old, Text)
+      End Get
+      Set(ByVal value As Object)
+        m_Old = value
+      End Set
+    End Property
     Public Sub New()
       Properties = New RepositoryItem(Me)
     End Sub
@@ -100,8 +108,12 @@ Namespace DevExpress.XtraEditors
       End Set
     End Property
     Protected Overrides Sub OnEnter(ByVal e As EventArgs)
-      OldEditValue = Text
+      m_Old = Text
       MyBase.OnEnter(e)
+    End Sub
+    Protected Overrides Sub OnValidated(ByVal e As EventArgs)
+      MyBase.OnValidated(e)
+      m_Old = Nothing
     End Sub
   End Class
 
