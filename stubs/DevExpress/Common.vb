@@ -40,6 +40,7 @@ Namespace DevExpress.Utils
     Public Property GradientMode As Drawing2D.LinearGradientMode
     Public ReadOnly Property Options As New AppearanceOptions
     Public ReadOnly Property TextOptions As New TextOptions
+    ''' <summary>The tab header (tab page) or focused cell (grid view) appearance: one inert sub-object.</summary>
     Public ReadOnly Property Header As AppearanceObject
       Get
         If m_Header Is Nothing Then m_Header = New AppearanceObject

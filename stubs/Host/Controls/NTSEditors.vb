@@ -1,20 +1,14 @@
 ' Stand-in for the host's editors and containers (NTSTextBox*, NTSCheckBox, NTSComboBox, NTSPanel, ...) on the XtraEditors stand-in.
 
-''' <summary>What the host's text editors share: designer fields and the edit title.</summary>
+''' <summary>What the host's text editors share: designer fields and the check on leaving.</summary>
 Public MustInherit Class NTSTextEdit
   Inherits DevExpress.XtraEditors.TextEdit
   Public Property NTSDbField As String = ""
   Public Property NTSForzaVisZoom As Boolean
   Public Property NTSOldValue As String = ""
-  Protected m_Title As String = ""
-
-  Protected Sub SetParam(ByVal strTitle As String, ByVal nMaxLen As Integer)
-    m_Title = strTitle
-    Properties.MaxLength = nMaxLen
-  End Sub
 
   Public Sub NTSSetParamTabe(ByVal oMenu As CLE__MENU, ByVal strTitle As String, ByVal nTabe As Integer)
-    SetParam(strTitle, 0)
+    Properties.MaxLength = 0
   End Sub
 
   ''' <summary>A value the editor refuses is replaced by the value it had on entry.</summary>
@@ -39,7 +33,7 @@ Public Class NTSTextBoxStr
     End Set
   End Property
   Public Sub NTSSetParam(ByVal oMenu As CLE__MENU, ByVal strTitle As String, ByVal nMaxLen As Integer, Optional ByVal bAllowNull As Boolean = False)
-    SetParam(strTitle, nMaxLen)
+    Properties.MaxLength = nMaxLen
   End Sub
 End Class
 
@@ -56,7 +50,7 @@ Public Class NTSTextBoxNum
   End Sub
 
   Public Sub NTSSetParam(ByVal oMenu As CLE__MENU, ByVal strTitle As String, ByVal strFormat As String, ByVal nMaxLen As Integer, Optional ByVal dMin As Decimal = 0, Optional ByVal dMax As Decimal = 0)
-    SetParam(strTitle, nMaxLen + If(strFormat.Contains("."), 4, 0))
+    Properties.MaxLength = nMaxLen + If(strFormat.Contains("."), 4, 0)
     NTSFormat = strFormat
     m_Min = dMin
     m_Max = dMax
@@ -82,7 +76,7 @@ Public Class NTSTextBoxData
   Private m_AllowNull As Boolean
 
   Public Sub NTSSetParam(ByVal oMenu As CLE__MENU, ByVal strTitle As String, ByVal bAllowNull As Boolean)
-    SetParam(strTitle, 10)
+    Properties.MaxLength = 10
     m_AllowNull = bAllowNull
   End Sub
 
