@@ -164,7 +164,27 @@ Namespace DevExpress.XtraEditors
     Implements ISupportInitialize
     Public ReadOnly Property Appearance As New AppearanceObject
     Public ReadOnly Property AppearanceCaption As New AppearanceObject
-    Public Property ShowCaption As Boolean = True
+    Private m_Text As String = ""
+    Private m_ShowCaption As Boolean = True
+    Public Property ShowCaption As Boolean
+      Get
+        Return m_ShowCaption
+      End Get
+      Set(ByVal value As Boolean)
+        m_ShowCaption = value
+        Text = m_Text
+      End Set
+    End Property
+    ''' <summary>The caption; not drawn when ShowCaption is False.</summary>
+    Public Overrides Property Text As String
+      Get
+        Return m_Text
+      End Get
+      Set(ByVal value As String)
+        m_Text = value
+        MyBase.Text = If(m_ShowCaption, value, "")
+      End Set
+    End Property
     Public Property BorderStyle As BorderStyles
     Public Sub BeginInit() Implements ISupportInitialize.BeginInit
     End Sub

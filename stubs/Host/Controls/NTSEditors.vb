@@ -125,6 +125,14 @@ Public Class NTSRadioButton
     MyBase.OnClick(e)
   End Sub
 
+  ''' <summary>Drawn as a radio button.</summary>
+  Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+    e.Graphics.Clear(If(BackColor = Color.Transparent AndAlso Parent IsNot Nothing, Parent.BackColor, BackColor))
+    Dim y As Integer = (Height - 13) \ 2
+    ControlPaint.DrawRadioButton(e.Graphics, New Rectangle(0, y, 13, 13), If(Checked, ButtonState.Checked, ButtonState.Normal) Or If(Enabled, ButtonState.Normal, ButtonState.Inactive))
+    TextRenderer.DrawText(e.Graphics, Text, Font, New Rectangle(17, 0, Width - 17, Height), If(Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine)
+  End Sub
+
   Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
     If Checked AndAlso Parent IsNot Nothing Then
       For Each c As Control In Parent.Controls
