@@ -1,2 +1,3 @@
+' Stand-in for the host ERP's shared controls of a child call (only passed along here).
 Public Class CLE__EVNT
 End Class

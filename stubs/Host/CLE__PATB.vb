@@ -1,2 +1,3 @@
+' Stand-in for the host ERP's table-path helper (only created by the module).
 Public Class CLE__PATB
 End Class
