@@ -92,6 +92,6 @@ Public Class CLE__MENU
   End Function
 
   Public Sub ReportImposta(ByVal oForm As Object)
-    CLE__APP.HostLog("ReportImposta " & If(TypeOf oForm Is Control, CType(oForm, Control).Name, ""))
+    CLE__APP.HostLog("ReportImposta " & TryCast(oForm, Control)?.Name)
   End Sub
 End Class

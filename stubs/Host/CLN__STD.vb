@@ -32,9 +32,9 @@ Public Class CLN__STD
     Return "'" & NTSCStr(oValue).Replace("'", "''") & "'"
   End Function
 
-  ''' <summary>A text as a report-formula literal.</summary>
+  ''' <summary>A text as a report-formula literal (quoted as in SQL).</summary>
   Public Shared Function ConvStrRpt(ByVal oValue As Object) As String
-    Return "'" & NTSCStr(oValue).Replace("'", "''") & "'"
+    Return CStrSQL(oValue)
   End Function
 
   ''' <summary>A date text in the form dd/MM/yyyy ("" when it is no date).</summary>
@@ -47,14 +47,14 @@ Public Class CLN__STD
   Public Shared Function GestError(ByVal ex As Exception, ByVal oForm As Object, Optional ByVal strExtra As String = "", _
                                    Optional ByVal strInfoError As String = "", Optional ByVal strErrorLogFile As String = "", _
                                    Optional ByVal bShow As Boolean = True) As String
-    Dim strForm As String = If(TypeOf oForm Is Control, CType(oForm, Control).Name, "")
+    Dim strForm As String = If(TryCast(oForm, Control)?.Name, "")
     Dim strMsg As String = ex.Message & If(strExtra <> "", vbCrLf & strExtra, "")
     If strErrorLogFile <> "" Then
       File.AppendAllText(strErrorLogFile, Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & strForm & " " & strInfoError & vbCrLf & _
                          strMsg & vbCrLf & ex.ToString & vbCrLf & vbCrLf)
     End If
     If bShow Then
-      Dim oApp As CLE__APP = If(TypeOf oForm Is FRM__CHIL, CType(oForm, FRM__CHIL).oApp, Nothing)
+      Dim oApp As CLE__APP = TryCast(oForm, FRM__CHIL)?.oApp
       If oApp IsNot Nothing Then oApp.MsgBoxErr(strMsg) Else MessageBox.Show(strMsg, strForm, MessageBoxButtons.OK, MessageBoxIcon.Error)
     End If
     Return strMsg

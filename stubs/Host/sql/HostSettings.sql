@@ -1,5 +1,6 @@
 -- Stand-in for the host ERP's settings store (CLE__MENU.GetSettingBus/SaveSettingBus; names stored lower-cased)
 -- and the instance ids of work tables (CLE__MENU.GetTblInstId).
+SET client_min_messages = warning;
 CREATE TABLE IF NOT EXISTS settings (
   codditt   varchar(12)  NOT NULL,
   programma varchar(50)  NOT NULL,
