@@ -11,21 +11,23 @@ Public Class CLE__MENU
     Return False
   End Function
 
+  Private Const SettingWhere As String = "codditt = @p0 AND lower(programma) = lower(@p1) AND lower(sezione) = lower(@p2) AND lower(sottosez) = lower(@p3) AND lower(chiave) = lower(@p4)"
+
   ''' <summary>A setting of the company (names compare without case); strDefault when not stored.</summary>
   Public Function GetSettingBus(ByVal strProgramma As String, ByVal strSezione As String, ByVal strSottosez As String, _
                                 ByVal strChiave As String, ByVal strDefault As String, ByVal strTipo As String, _
                                 ByVal strDefault2 As String) As String
-    Dim dt As DataTable = oCleComm.GetTable("SELECT valore FROM settings WHERE codditt = @p0 AND programma = @p1 AND sezione = @p2 AND sottosez = @p3 AND chiave = @p4", _
-                                            App.Ditta, strProgramma.ToLower, strSezione.ToLower, strSottosez.ToLower, strChiave.ToLower)
+    Dim dt As DataTable = oCleComm.GetTable("SELECT valore FROM settings WHERE " & SettingWhere, App.Ditta, strProgramma, strSezione, strSottosez, strChiave)
     Return If(dt.Rows.Count = 0, strDefault, CStr(dt.Rows(0)(0)))
   End Function
 
   Public Function SaveSettingBus(ByVal strProgramma As String, ByVal strSezione As String, ByVal strSottosez As String, _
                                  ByVal strChiave As String, ByVal strValore As String, ByVal strTipo As String, _
                                  ByVal strOpz1 As String, ByVal strOpz2 As String, ByVal strOpz3 As String) As Boolean
-    oCleComm.Execute("INSERT INTO settings (codditt, programma, sezione, sottosez, chiave, valore) VALUES (@p0, @p1, @p2, @p3, @p4, @p5) " & _
-                     "ON CONFLICT (codditt, programma, sezione, sottosez, chiave) DO UPDATE SET valore = EXCLUDED.valore", _
-                     App.Ditta, strProgramma.ToLower, strSezione.ToLower, strSottosez.ToLower, strChiave.ToLower, If(strValore, ""))
+    If oCleComm.Execute("UPDATE settings SET valore = @p5 WHERE " & SettingWhere, App.Ditta, strProgramma, strSezione, strSottosez, strChiave, If(strValore, "")) = 0 Then
+      oCleComm.Execute("INSERT INTO settings (codditt, programma, sezione, sottosez, chiave, valore) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)", _
+                       App.Ditta, strProgramma, strSezione, strSottosez, strChiave, If(strValore, ""))
+    End If
     Return True
   End Function
 

@@ -1,4 +1,4 @@
--- Stand-in for the host ERP's settings store (CLE__MENU.GetSettingBus/SaveSettingBus; names stored lower-cased)
+-- Stand-in for the host ERP's settings store (CLE__MENU.GetSettingBus/SaveSettingBus; names compare without case)
 -- and the instance ids of work tables (CLE__MENU.GetTblInstId).
 SET client_min_messages = warning;
 CREATE TABLE IF NOT EXISTS settings (
