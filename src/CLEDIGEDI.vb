@@ -61,7 +61,7 @@ Partial Public Class CLEDIGEDI
     Return True
   End Function
 
-  ''' <summary>Module options from the host settings (program BSDIGEDI, section OPZIONI).</summary>
+  ''' <summary>Module options from the host settings (as CLE__MENU.GetSettingBus("BSDIGEDI", "OPZIONI", ".", key) reads them).</summary>
   Public Sub LeggiRegistro()
     bCollega_MG_DI = Val(Opzione("Collega_MG_DI", "0")) <> 0
     strSmtpServer = Opzione("SmtpServer", "localhost")
@@ -70,8 +70,8 @@ Partial Public Class CLEDIGEDI
   End Sub
 
   Private Function Opzione(ByVal strChiave As String, ByVal strDefault As String) As String
-    Dim dt As DataTable = oCleComm.GetTable("SELECT valore FROM settings WHERE codditt = @p0 AND lower(programma) = 'bsdigedi' " & _
-                                            "AND lower(sezione) = 'opzioni' AND lower(chiave) = lower(@p1)", strDittaCorrente, strChiave)
+    Dim dt As DataTable = oCleComm.GetTable("SELECT valore FROM settings WHERE codditt = @p0 AND programma = 'bsdigedi' " & _
+                                            "AND sezione = 'opzioni' AND sottosez = '.' AND chiave = @p1", strDittaCorrente, strChiave.ToLower)
     Return If(dt.Rows.Count = 0, strDefault, CStr(dt.Rows(0)(0)))
   End Function
 
@@ -81,7 +81,7 @@ Partial Public Class CLEDIGEDI
 
   ' Reports the failure to the forms; always False.
   Private Function Errore(ByVal ex As Exception) As Boolean
-    ThrowRemoteEvent(New NTSEventArgs("", ex.Message))
+    ThrowRemoteEvent(New NTSEventArgs("ERROR", ex.Message))
     Return False
   End Function
 
@@ -214,9 +214,10 @@ Partial Public Class CLEDIGEDI
     Return Descrizione(strDescr, "SELECT tb_desciva FROM tabciva WHERE tb_codciva = @p0", nCodese)
   End Function
 
-  ' Empty text: no date.
+  ' No date (empty text) gives NULL.
   Private Shared Function DataOpz(ByVal strData As String) As Object
-    Return If(String.IsNullOrWhiteSpace(strData), DBNull.Value, CObj(CLN__STD.NTSCDate(strData)))
+    Dim d As Date = CLN__STD.NTSCDate(strData)
+    Return If(d = Nothing, DBNull.Value, CObj(d))
   End Function
 
   ' Writes the subject's current declaration data (bDich) and its VAT exemption code (bEsenzione).

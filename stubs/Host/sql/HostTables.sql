@@ -15,11 +15,7 @@ CREATE TABLE IF NOT EXISTS tabanaz (
   tb_sesso     varchar(1)   NOT NULL DEFAULT '',
   tb_datnasc   timestamp,
   tb_locnasc   varchar(40)  NOT NULL DEFAULT '',
-  tb_pronasc   varchar(2)   NOT NULL DEFAULT '',
-  tb_azindir   varchar(100) NOT NULL DEFAULT '',
-  tb_azcap     varchar(10)  NOT NULL DEFAULT '',
-  tb_azcitta   varchar(50)  NOT NULL DEFAULT '',
-  tb_azprov    varchar(2)   NOT NULL DEFAULT ''
+  tb_pronasc   varchar(2)   NOT NULL DEFAULT ''
 );
 
 -- customers (an_tipo C) and suppliers (F), with the "current declaration" data
@@ -39,7 +35,6 @@ CREATE TABLE IF NOT EXISTS anagra (
   an_cap      varchar(10) NOT NULL DEFAULT '',
   an_citta    varchar(50) NOT NULL DEFAULT '',
   an_prov     varchar(2)  NOT NULL DEFAULT '',
-  an_email    varchar(100) NOT NULL DEFAULT '',
   an_codese   integer     NOT NULL DEFAULT 0,
   an_dicnum   varchar(16) NOT NULL DEFAULT '',
   an_dicdata  timestamp,
@@ -110,15 +105,4 @@ CREATE TABLE IF NOT EXISTS testmag (
   tm_dicanno integer     NOT NULL DEFAULT 0,
   tm_dicnum  integer     NOT NULL DEFAULT 0,
   PRIMARY KEY (codditt, tm_tipork, tm_anno, tm_serie, tm_numdoc)
-);
-
--- host settings (CLE__MENU.GetSettingBus/SaveSettingBus); names compare lower-cased
-CREATE TABLE IF NOT EXISTS settings (
-  codditt   varchar(12)  NOT NULL,
-  programma varchar(50)  NOT NULL,
-  sezione   varchar(50)  NOT NULL,
-  sottosez  varchar(50)  NOT NULL DEFAULT '.',
-  chiave    varchar(80)  NOT NULL,
-  valore    text         NOT NULL DEFAULT '',
-  PRIMARY KEY (codditt, programma, sezione, sottosez, chiave)
 );
