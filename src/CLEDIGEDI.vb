@@ -129,30 +129,26 @@ Partial Public Class CLEDIGEDI
     If dsShared Is Nothing Then Return True
     Dim dt As DataTable = dsShared.Tables("DICHINT")
     Dim aCols() As String = (From c As DataColumn In dt.Columns Where Not c.ColumnName.StartsWith("xx_") Select c.ColumnName).ToArray()
-    Dim strKey As String = " WHERE codditt = @p{0} AND di_tipo = @p{1} AND di_anno = @p{2} AND di_numero = @p{3}"
+    Dim aKey() As String = {"codditt", "di_tipo", "di_anno", "di_numero"}
     Dim nRighe As Integer = 0
     If Not InTransazione(Sub(tr)
                            For Each r As DataRow In dt.Rows
+                             If r.RowState = DataRowState.Unchanged Then Continue For
                              Dim aVal As New List(Of Object)
+                             If r.RowState <> DataRowState.Deleted Then aVal.AddRange(aCols.Select(Function(c) r(c)))
+                             Dim n As Integer = aVal.Count
+                             If r.RowState <> DataRowState.Added Then aVal.AddRange(aKey.Select(Function(c) r(c, DataRowVersion.Original)))
+                             Dim strWhere As String = String.Format(" WHERE codditt = @p{0} AND di_tipo = @p{1} AND di_anno = @p{2} AND di_numero = @p{3}", n, n + 1, n + 2, n + 3)
                              Dim strSQL As String
-                             Dim n As Integer = aCols.Length
                              Select Case r.RowState
                                Case DataRowState.Added
-                                 aVal.AddRange(aCols.Select(Function(c) r(c)))
                                  strSQL = "INSERT INTO dichint (" & String.Join(", ", aCols) & ") VALUES (" & _
                                           String.Join(", ", Enumerable.Range(0, n).Select(Function(i) "@p" & i)) & ")"
                                Case DataRowState.Modified
-                                 aVal.AddRange(aCols.Select(Function(c) r(c)))
-                                 strSQL = "UPDATE dichint SET " & String.Join(", ", Enumerable.Range(0, n).Select(Function(i) aCols(i) & " = @p" & i)) & _
-                                          String.Format(strKey, n, n + 1, n + 2, n + 3)
-                               Case DataRowState.Deleted
-                                 strSQL = "DELETE FROM dichint" & String.Format(strKey, 0, 1, 2, 3)
+                                 strSQL = "UPDATE dichint SET " & String.Join(", ", Enumerable.Range(0, n).Select(Function(i) aCols(i) & " = @p" & i)) & strWhere
                                Case Else
-                                 Continue For
+                                 strSQL = "DELETE FROM dichint" & strWhere
                              End Select
-                             If r.RowState <> DataRowState.Added Then
-                               aVal.AddRange(New String() {"codditt", "di_tipo", "di_anno", "di_numero"}.Select(Function(c) r(c, DataRowVersion.Original)))
-                             End If
                              nRighe += Cmd(tr, strSQL, aVal.ToArray()).ExecuteNonQuery()
                            Next
                          End Sub) Then Return False
@@ -270,11 +266,8 @@ Partial Public Class CLEDIGEDI
                 "di_desope, di_impmaxplaf, di_clinum, di_clidata, di_desmerce) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13)", _
             strDittaCorrente, strTipo, nSediAnno, nNumero, nCto, strTipodich, dtEmis, dtInval, dtScad, _
             strDesope, dImporto, strClinum, oClidata, strDesmerce).ExecuteNonQuery()
-        If strTipo = "C" Then
-          AggiornaAnagra(tr, nCto, bDichcorrente, strClinum, oClidata, dtScad, dImporto, bEsenzione, nCodese)
-        Else
-          AggiornaAnagra(tr, nCto, bDichcorrente, CStr(nNumero), dtEmis, dtScad, dImporto, bEsenzione, nCodese)
-        End If
+        AggiornaAnagra(tr, nCto, bDichcorrente, If(strTipo = "C", strClinum, CStr(nNumero)), If(strTipo = "C", oClidata, dtEmis), _
+                       dtScad, dImporto, bEsenzione, nCodese)
       Next
     End Sub)
     If bSaltati Then bPeriodica = True
@@ -288,13 +281,8 @@ Partial Public Class CLEDIGEDI
                                ByVal bEsenzione As Boolean, ByVal nCodese As Integer, ByVal nConto As Integer, _
                                ByVal bDichcorrente As Boolean, ByVal dImporto As Decimal) As Boolean
     Dim n As Integer = 0
-    Dim ok As Boolean = InTransazione(Sub(tr)
-      If strTipo = "C" Then
-        n = AggiornaAnagra(tr, nConto, bDichcorrente, strClinum, DataOpz(strClidata), dtScad, dImporto, bEsenzione, nCodese)
-      Else
-        n = AggiornaAnagra(tr, nConto, bDichcorrente, CStr(nNumero), dtEmis, dtScad, dImporto, bEsenzione, nCodese)
-      End If
-    End Sub)
+    Dim ok As Boolean = InTransazione(Sub(tr) n = AggiornaAnagra(tr, nConto, bDichcorrente, If(strTipo = "C", strClinum, CStr(nNumero)), _
+                                                                If(strTipo = "C", DataOpz(strClidata), dtEmis), dtScad, dImporto, bEsenzione, nCodese))
     nErr = n
     Return ok
   End Function
