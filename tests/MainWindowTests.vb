@@ -1,0 +1,40 @@
+Public Class MainWindowTests
+  Implements IDisposable
+  Private ReadOnly oApp As New TestApp
+  Private frm As FRMDIGEDI
+
+  Public Sub New()
+    ResetDb()
+  End Sub
+
+  Public Sub Dispose() Implements IDisposable.Dispose
+    If frm IsNot Nothing AndAlso Not frm.IsDisposed Then frm.Close() : frm.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub OpensInStateZero()
+    frm = OpenMain(oApp)
+    Assert.Equal(0, frm.nStato)
+    Assert.False(frm.grDich.Visible)
+    Assert.False(frm.fmFiltri.Visible)
+    Assert.True(frm.tlbApri.Enabled)
+    For Each btn In {frm.tlbRipristina, frm.tlbGenera, frm.tlbRecordSalva, frm.tlbRecordCancella, frm.tlbMovimenti, frm.tlbGenerafile, frm.tlbStampante}
+      Assert.False(btn.Enabled)
+    Next
+    Assert.Empty(oApp.Messages)
+  End Sub
+
+  <Fact>
+  Public Sub ApriLoadsTheYearsSupplierDeclarations()
+    AddDich("F", 1, 2001)
+    AddDich("F", 2, 2002)
+    AddDich("C", 1, 1001)
+    frm = OpenMain(oApp)
+    Apri(frm, "F")
+    Assert.Equal(1, frm.nStato)
+    Assert.Equal(2, frm.grvDich.RowCount)
+    Assert.Equal("FORNITORE UNO SRL", frm.grvDich.GetRowCellValue(0, "xx_conto"))
+    Assert.False(frm.tlbApri.Enabled)
+    Assert.True(IO.Directory.Exists(IO.Path.Combine(oApp.OfficeDir, "DIC", Anno.ToString())))
+  End Sub
+End Class
