@@ -193,7 +193,8 @@ Public Class NTSTabPage
   End Property
 End Class
 
-''' <summary>The file dialog of the host; FileName keeps its value when the dialog is cancelled.</summary>
+''' <summary>The file dialog of the host; FileName keeps its value when the dialog is cancelled. ShowDialog is overridable so
+''' that a test can answer the dialog.</summary>
 Public Class NTSOpenFileDialog
   Inherits System.ComponentModel.Component
   Public Property oMenu As CLE__MENU
@@ -206,7 +207,7 @@ Public Class NTSOpenFileDialog
   Public Property ShowReadOnly As Boolean
   Public Property Title As String = ""
 
-  Public Function ShowDialog() As DialogResult
+  Public Overridable Function ShowDialog() As DialogResult
     Using d As New OpenFileDialog With {.CheckFileExists = CheckFileExists, .DefaultExt = DefaultExt, .FileName = FileName, .Filter = Filter,
         .InitialDirectory = InitialDirectory, .ShowHelp = ShowHelp, .ShowReadOnly = ShowReadOnly, .Title = Title}
       ShowDialog = d.ShowDialog()
