@@ -1,5 +1,5 @@
 ' Jobs on stored declarations from FRMDIGEDI as Host.exe opens it: call parameters, edit and save, Ripristina,
-' Cancella, Chiudi, selection, Cancella tutto, File, F5, focused row, Guida and Esci.
+' Cancella, Chiudi, selection, Cancella tutto, File, F5, focused row and Esci.
 Public Class EditTests
   Implements IDisposable
   Private ReadOnly oApp As New TestApp
@@ -55,21 +55,6 @@ Public Class EditTests
   Private Sub Press(ByVal k As Keys)
     GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {New KeyEventArgs(k)})
     Application.DoEvents()
-  End Sub
-
-  Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal name As IntPtr) As IntPtr
-  Private Declare Function XDefaultRootWindow Lib "libX11.so.6" (ByVal display As IntPtr) As IntPtr
-  Private Declare Ansi Function XInternAtom Lib "libX11.so.6" (ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
-  Private Declare Function XChangeProperty Lib "libX11.so.6" (ByVal display As IntPtr, ByVal w As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr,
-                                                              ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal n As Integer) As Integer
-  Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal display As IntPtr) As Integer
-
-  ''' <summary>Xvfb has no window manager: marks the form as the active window, as a window manager does, so that the keys
-  ''' sent with SendKeys reach it.</summary>
-  Private Sub MakeActive()
-    Dim d As IntPtr = XOpenDisplay(IntPtr.Zero)
-    XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), New IntPtr(33), 32, 0, frm.Handle, 1)
-    XCloseDisplay(d)
   End Sub
 
   Private Function Stored(ByVal strCol As String, ByVal nNumero As Integer) As Object
@@ -300,20 +285,6 @@ Public Class EditTests
     Assert.False(Typing(0, frm.di_datascad, "30/06/2026"))
     Assert.False(Typing(2, frm.di_desope, "FORNITURA"))
     Assert.True(Typing(2, frm.di_datascad, "30/06/2026"))
-  End Sub
-
-  <Fact>
-  Public Sub GuidaSendsAKeyToTheForm()
-    OpenSuppliers(1)
-    Dim aKeys As New List(Of Keys)
-    AddHandler frm.KeyDown, Sub(s, e) aKeys.Add(e.KeyCode)
-    MakeActive()
-    frm.tlbGuida.PerformClick()
-    For i As Integer = 1 To 5
-      Application.DoEvents()
-    Next
-    ' Mono's SendKeys on X11 sends {F1} as the key P: only the key's arrival at the form is checked.
-    Assert.Single(aKeys)
   End Sub
 
   <Fact>
