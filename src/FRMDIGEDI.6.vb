@@ -346,9 +346,9 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
     Public Overridable Sub ApriFile(ByVal strPath As String)
         Try
 
-            ' False overwrites an existing file. Encoding.Default writes in the system ANSI code
-            ' page. If opening fails the error is only reported, and lw1 keeps its previous value.
-            lw1 = New StreamWriter(strPath, False, System.Text.Encoding.Default)
+            ' False overwrites an existing file. ANSI code page 1252 without byte-order mark, CR LF on
+            ' every system. If opening fails the error is only reported, and lw1 keeps its previous value.
+            lw1 = New StreamWriter(strPath, False, System.Text.Encoding.GetEncoding(1252)) With {.NewLine = vbCrLf}
 
         Catch ex As Exception
             Dim strMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
