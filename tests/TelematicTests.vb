@@ -1,0 +1,154 @@
+' "Genera file telematico" through FRMDIGEDI as Host.exe opens it, and the checks the job rests on.
+Imports System.IO
+
+Public Class TelematicTests
+  Implements IDisposable
+  Private ReadOnly oApp As New TestApp
+  Private frm As FRMDIGEDI
+  Private tmDialog As Timer
+  Private prSink As Process
+
+  Public Sub New()
+    ResetDb()
+    ' A customs office: no VAT number, an_tpsogiva D.
+    AddAnagra(2003, "F", "DOGANA DI MILANO", Nothing)
+    Db().Execute("UPDATE anagra SET an_tpsogiva = 'D' WHERE an_conto = 2003")
+  End Sub
+
+  Public Sub Dispose() Implements IDisposable.Dispose
+    If tmDialog IsNot Nothing Then tmDialog.Dispose()
+    If frm IsNot Nothing AndAlso Not frm.IsDisposed Then frm.Close() : frm.Dispose()
+    If prSink IsNot Nothing Then
+      If Not prSink.HasExited Then prSink.Kill()
+      prSink.WaitForExit()
+      prSink.Dispose()
+    End If
+  End Sub
+
+  ' FRMDIGEDI opened on the suppliers; the year's folder emptied.
+  Private Function Open() As String
+    frm = OpenMain(oApp)
+    Apri(frm, "F")
+    Dim strDir As String = Path.Combine(oApp.OfficeDir, "DIC", Anno.ToString())
+    For Each f As String In Directory.GetFileSystemEntries(strDir)
+      If Directory.Exists(f) Then Directory.Delete(f, True) Else File.Delete(f)
+    Next
+    Return strDir
+  End Function
+
+  ' Clicks "Genera file telematico"; FRMDIGETE, if it shows, gets fill (Nothing: Annulla), then Ok
+  ' (Annulla when Ok leaves it open). True when FRMDIGETE showed.
+  Private Function Genera(ByVal fill As Action(Of FRMDIGETE)) As Boolean
+    Dim bShown As Boolean = False
+    tmDialog = New Timer With {.Interval = 50}
+    AddHandler tmDialog.Tick, Sub()
+                                Dim d As FRMDIGETE = Application.OpenForms.OfType(Of FRMDIGETE)().FirstOrDefault(Function(f) f.Visible)
+                                If d Is Nothing Then Return
+                                tmDialog.Stop()
+                                bShown = True
+                                If fill IsNot Nothing Then
+                                  fill(d)
+                                  d.cmdOk.PerformClick()
+                                End If
+                                If d.bGeteAnnullato Then d.cmdAnnulla.PerformClick()
+                              End Sub
+    tmDialog.Start()
+    frm.tlbGenerafile.PerformClick()
+    Application.DoEvents()
+    tmDialog.Stop()
+    Return bShown
+  End Function
+
+  Private Function FreePort() As Integer
+    Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+    l.Start()
+    FreePort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+    l.Stop()
+  End Function
+
+  ' The SMTP sink on a free port, saving into its own folder; the module's options point at it.
+  Private Function StartSink() As String
+    Dim nPort As Integer = FreePort()
+    Dim strDir As String = Path.Combine(Path.GetTempPath(), "sytavan_sink_" & nPort)
+    If Directory.Exists(strDir) Then Directory.Delete(strDir, True)
+    Dim strExe As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(TelematicTests).Assembly.Location),
+                                                         "..", "..", "..", "..", "stubs", "SmtpSink", "bin", "Debug", "net48", "SmtpSink.exe"))
+    prSink = Process.Start(New ProcessStartInfo("mono", """" & strExe & """ " & nPort & " """ & strDir & """") With
+                           {.UseShellExecute = False, .RedirectStandardOutput = True})
+    Assert.StartsWith("SmtpSink: 127.0.0.1:" & nPort, prSink.StandardOutput.ReadLine())
+    For Each kv In {({"SmtpServer", "127.0.0.1"}), ({"SmtpPort", nPort.ToString()}), ({"SmtpMittente", "dichiarazioni@prova.it"})}
+      Db().Execute("INSERT INTO settings (codditt, programma, sezione, sottosez, chiave, valore) VALUES ('PROVA', 'BSDIGEDI', 'OPZIONI', '.', @p0, @p1)", kv(0), kv(1))
+    Next
+    Return strDir
+  End Function
+
+  ' The records of the .dic file, read as written: one byte a character, CR LF after each.
+  Private Shared Function Records(ByVal strFile As String) As String()
+    Dim s As String = Text.Encoding.GetEncoding(1252).GetString(File.ReadAllBytes(strFile))
+    Assert.EndsWith(vbCrLf, s)
+    Return s.Substring(0, s.Length - 2).Split({vbCrLf}, StringSplitOptions.None)
+  End Function
+
+  <Fact>
+  Public Sub GeneraFileTelematico_WritesFilePdfsZipMailAndStoresTheRows()
+    AddDich("F", 1, 2001)
+    AddDich("F", 2, 2003, "3")
+    Dim strSink As String = StartSink()
+    Dim strDir As String = Open()
+    frm.tlbSelezionaTutto.PerformClick()
+    Assert.True(Genera(Sub(d)
+                         d.ckB49.Checked = True
+                         d.ckZipFile.Checked = True
+                         d.ckInviaEmail.Checked = True
+                         d.edEmail1.Text = "studio@example.com"
+                         d.edEmail2.Text = "copia@example.com"
+                       End Sub))
+    Assert.DoesNotContain(oApp.Messages, Function(m) m.Contains("ATTENZIONE"))
+    Assert.Contains("SELEZIONATE, eseguita con successo.", oApp.Messages.Last())
+
+    ' The file: A, one B per declaration (national, then customs office), Z with their count.
+    Dim aRec() As String = Records(Path.Combine(strDir, "PROVA_1.dic"))
+    Assert.Equal(4, aRec.Length)
+    Assert.All(aRec, Sub(r) Assert.Equal(1898, r.Length))
+    Assert.All(aRec, Sub(r) Assert.EndsWith("A", r))
+    Assert.StartsWith("A" & Space(14) & "IVI15" & "01" & "12345678903     ", aRec(0))
+    For Each r In {aRec(1), aRec(2)}
+      Assert.StartsWith("B12345678903     ", r)
+      Assert.Equal("PROVA SRL", Mid(r, 158, 60).TrimEnd())       ' declarant
+      Assert.Equal("12345678903", Mid(r, 218, 11))
+      Assert.Equal("1100000", Mid(r, 824, 7))                     ' plafond S, annual VAT return filed
+    Next
+    Assert.Equal("102026", Mid(aRec(1), 516, 6))                  ' national recipient
+    Assert.Equal("1               2026000743110157     00743110157", Mid(aRec(1), 670, 48))
+    Assert.Equal("FORNITORE UNO SRL", Mid(aRec(1), 762, 60).TrimEnd())
+    Assert.Equal("012026", Mid(aRec(2), 516, 6))                  ' customs office, period 10/01-31/12
+    Assert.Equal(StrDup(32, "0") & "10012026" & "31122026", Mid(aRec(2), 522, 48))
+    Assert.Equal("2               20261" & Space(16) & StrDup(11, "0") & Space(105), Mid(aRec(2), 670, 153))
+    Assert.Equal("Z" & Space(14) & "000000002" & Space(9), aRec(3).Substring(0, 33))
+
+    ' One PDF per declaration, the zip of the file and the PDFs.
+    Dim aPdf() As String = {"Dichiarazione_PROVA_2026_1_1_2001.pdf", "Dichiarazione_PROVA_2026_2_1_2003.pdf"}
+    For Each f In aPdf
+      Using doc As PdfSharp.Pdf.PdfDocument = PdfSharp.Pdf.IO.PdfReader.Open(Path.Combine(strDir, f), PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+        Assert.Equal(1, doc.PageCount)
+      End Using
+    Next
+    Dim strZip As String = Text.Encoding.ASCII.GetString(File.ReadAllBytes(Path.Combine(strDir, "PROVA_1.zip")))
+    Assert.StartsWith("PK", strZip)
+    Assert.All(aPdf.Concat({"PROVA_1.dic"}), Sub(f) Assert.Contains(f, strZip))
+
+    ' The e-mail in the sink: to the main address, copy to the second, the zip attached.
+    Dim strMail As String = File.ReadAllText(Directory.GetFiles(strSink).Single())
+    Assert.Contains("X-Envelope-From: <dichiarazioni@prova.it>", strMail)
+    Assert.Contains("To: studio@example.com", strMail)
+    Assert.Contains("Cc: copia@example.com", strMail)
+    Assert.Contains("Subject: INVIO TELEMATICO DICHIARAZIONI DI INTENTO - PROVA SRL", strMail)
+    Assert.Contains("filename=PROVA_1.zip", strMail)
+
+    ' The rows: status I, send id, PDF path, protocol, no receipt; stored.
+    Dim dt As DataTable = Db().GetTable("SELECT di_statustel, di_idtel, di_filedic, di_prottel, di_rictel FROM dichint ORDER BY di_numero")
+    For i As Integer = 0 To 1
+      Assert.Equal({"I", 1, frm.oCleGedi.strPathDic & "\" & aPdf(i), StrDup(22, "0") & (i + 1), DBNull.Value}, dt.Rows(i).ItemArray)
+    Next
+  End Sub
+End Class
