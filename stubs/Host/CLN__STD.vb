@@ -75,9 +75,14 @@ Public Class CLN__STD
     End Try
   End Function
 
-  ''' <summary>Opens a file (or starts a program) with its arguments; the call goes to the host log too.</summary>
+  ''' <summary>Opens a file (or starts a program) with its arguments; the call goes to the host log too, and so does
+  ''' a program or viewer this system lacks (notepad on Linux) instead of an error.</summary>
   Public Shared Sub NTSProcessStart(ByVal strFile As String, ByVal strArgs As String)
     CLE__APP.HostLog("NTSProcessStart " & strFile & " " & strArgs)
-    Process.Start(New ProcessStartInfo(strFile, strArgs) With {.UseShellExecute = True})
+    Try
+      Process.Start(New ProcessStartInfo(strFile, strArgs) With {.UseShellExecute = True})
+    Catch ex As ComponentModel.Win32Exception
+      CLE__APP.HostLog("NTSProcessStart not started: " & ex.Message)
+    End Try
   End Sub
 End Class
