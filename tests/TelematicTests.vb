@@ -151,4 +151,35 @@ Public Class TelematicTests
       Assert.Equal({"I", 1, frm.oCleGedi.strPathDic & "\" & aPdf(i), StrDup(22, "0") & (i + 1), DBNull.Value}, dt.Rows(i).ItemArray)
     Next
   End Sub
+
+  ' Nothing written: no file in the folder, every row still N.
+  Private Sub NothingWritten(ByVal strDir As String)
+    Assert.Empty(Directory.GetFileSystemEntries(strDir))
+    Assert.Equal(0L, Scalar("SELECT count(*) FROM dichint WHERE di_statustel <> 'N' OR di_idtel <> 0"))
+  End Sub
+
+  <Fact>
+  Public Sub NationalSupplierWithoutVatNumberOrNameIsLoggedAndStopsIt()
+    Db().Execute("UPDATE anagra SET an_pariva = NULL WHERE an_conto = 2001")
+    AddAnagra(2004, "F", "ROSSI MARIO", "12345678903")
+    Db().Execute("UPDATE anagra SET an_persfg = 'F' WHERE an_conto = 2004")
+    For Each nConto In {2001, 2002, 2003, 2004}
+      AddDich("F", nConto - 2000, nConto)
+    Next
+    Dim strDir As String = Open()
+    File.Delete(CLE__APP.HostLogFile)
+    frm.tlbSelezionaTutto.PerformClick()
+    Assert.False(Genera(Sub(d) d.ckB49.Checked = True))
+    ' The national supplier without VAT number and the natural person without surname and name; not
+    ' the complete supplier nor the customs office without VAT number.
+    Dim strLog As String = Path.Combine(oApp.ErrorLogDir, "BNDIGEDI.LOG")
+    Assert.Equal({"ERRORE: FORNITORE: 2001 - 'FORNITORE UNO SRL', manca la PARTITA IVA.",
+                  "ERRORE: FORNITORE: 2004 - 'ROSSI MARIO', manca il COGNOME.",
+                  "ERRORE: FORNITORE: 2004 - 'ROSSI MARIO', manca il NOME."}, File.ReadAllLines(strLog).Skip(2))
+    ' One error message; the log opened with notepad (not on this system: only the host log has it).
+    Assert.Equal(2, oApp.Messages.Count)
+    Assert.Contains("Dati mancanti su alcuni fornitori.", oApp.Messages(1))
+    Assert.Contains("NTSProcessStart notepad " & strLog, File.ReadAllText(CLE__APP.HostLogFile))
+    NothingWritten(strDir)
+  End Sub
 End Class
