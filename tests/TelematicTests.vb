@@ -36,9 +36,9 @@ Public Class TelematicTests
     Return strDir
   End Function
 
-  ' Clicks "Genera file telematico"; FRMDIGETE, if it shows, gets fill (Nothing: Annulla), then Ok
-  ' (Annulla when Ok leaves it open). True when FRMDIGETE showed.
-  Private Function Genera(ByVal fill As Action(Of FRMDIGETE)) As Boolean
+  ' Clicks "Genera file telematico"; FRMDIGETE, if it shows, gets fill, then Ok when bOk, then Annulla
+  ' when still open. True when FRMDIGETE showed.
+  Private Function Genera(ByVal fill As Action(Of FRMDIGETE), Optional ByVal bOk As Boolean = True) As Boolean
     Dim bShown As Boolean = False
     tmDialog = New Timer With {.Interval = 50}
     AddHandler tmDialog.Tick, Sub()
@@ -46,11 +46,12 @@ Public Class TelematicTests
                                 If d Is Nothing Then Return
                                 tmDialog.Stop()
                                 bShown = True
-                                If fill IsNot Nothing Then
+                                Try
                                   fill(d)
-                                  d.cmdOk.PerformClick()
-                                End If
-                                If d.bGeteAnnullato Then d.cmdAnnulla.PerformClick()
+                                  If bOk Then d.cmdOk.PerformClick()
+                                Finally
+                                  If d.bGeteAnnullato Then d.cmdAnnulla.PerformClick()
+                                End Try
                               End Sub
     tmDialog.Start()
     frm.tlbGenerafile.PerformClick()
@@ -145,6 +146,9 @@ Public Class TelematicTests
     Assert.Contains("Subject: INVIO TELEMATICO DICHIARAZIONI DI INTENTO - PROVA SRL", strMail)
     Assert.Contains("filename=PROVA_1.zip", strMail)
 
+    ' The choices kept for the next time.
+    Assert.Equal("studio@example.com", Scalar("SELECT valore FROM settings WHERE sezione = 'RECENT' AND chiave = 'EMail1'"))
+
     ' The rows: status I, send id, PDF path, protocol, no receipt; stored.
     Dim dt As DataTable = Db().GetTable("SELECT di_statustel, di_idtel, di_filedic, di_prottel, di_rictel FROM dichint ORDER BY di_numero")
     For i As Integer = 0 To 1
@@ -181,5 +185,101 @@ Public Class TelematicTests
     Assert.Contains("Dati mancanti su alcuni fornitori.", oApp.Messages(1))
     Assert.Contains("NTSProcessStart notepad " & strLog, File.ReadAllText(CLE__APP.HostLogFile))
     NothingWritten(strDir)
+  End Sub
+
+  <Fact>
+  Public Sub ReceiptStatusOrNoPlafondStopsItBeforeTheDialog()
+    AddDich("F", 1, 2001, "1", "I")
+    AddDich("F", 2, 2002)
+    Dim strDir As String = Open()
+    frm.tlbSelezionaTutto.PerformClick()
+    ' No annual VAT row for the year, then plafond type N.
+    Db().Execute("DELETE FROM anniva")
+    Assert.False(Genera(Sub(d) d.ckB49.Checked = True))
+    Db().Execute("INSERT INTO anniva (codditt, ai_anno, ai_gesplaf) VALUES ('PROVA', @p0, 'N')", Anno)
+    Assert.False(Genera(Sub(d) d.ckB49.Checked = True))
+    Assert.Equal(2, oApp.Messages.Where(Function(m) m.Contains("'Anno IVA' oppure 'Tipo Plafond' non impostato.")).Count())
+    ' A selected declaration with its receipt (status R), plafond set.
+    Db().Execute("UPDATE anniva SET ai_gesplaf = 'S'")
+    Db().Execute("UPDATE dichint SET di_statustel = 'R' WHERE di_numero = 2")
+    frm.Close()
+    Open()
+    frm.tlbSelezionaTutto.PerformClick()
+    Assert.False(Genera(Sub(d) d.ckB49.Checked = True))
+    Assert.Contains("'assegnato ricevuta'", oApp.Messages.Last())
+    Assert.Empty(Directory.GetFileSystemEntries(strDir))
+    Assert.Equal(0L, Scalar("SELECT count(*) FROM dichint WHERE di_idtel <> 0"))
+  End Sub
+
+  <Fact>
+  Public Sub GeteChecksWhatTheFileNeedsAndAnnullaWritesNothing()
+    Db().Execute("UPDATE tabanaz SET tb_azpersfg = 'F', tb_azcognome = 'Rossi', tb_aznome = 'Maria', tb_sesso = 'F', tb_locnasc = 'MILANO', tb_pronasc = 'MI'")
+    For Each kv In {({"ckSelTab", "1"}), ({"edB41", "RSSMRA70A01F205V"}), ({"cbB42", "01"}), ({"ckB49", "1"}), ({"InviaEMail", "-1"}), ({"EMail1", "studio@example.com"})}
+      Db().Execute("INSERT INTO settings (codditt, programma, sezione, sottosez, chiave, valore) VALUES ('PROVA', 'BSDIGEDI', 'RECENT', '.', @p0, @p1)", kv(0), kv(1))
+    Next
+    AddDich("F", 1, 2001)
+    Dim strDir As String = Open()
+    frm.tlbSelezionaTutto.PerformClick()
+    Dim lstOut As New List(Of String)
+    Dim Stato = Sub(d As FRMDIGETE) lstOut.Add(String.Join(",", d.ckSelTab.Checked, d.edB41.Enabled, d.ckB49.Checked, d.ckB50.Checked, d.ckB50.Enabled, d.ckB54.Enabled, d.edEmail1.Enabled))
+    ' Ok with the state set by each step: the tab shown and the message (Ok leaves the dialog open).
+    Dim Prova = Sub(d As FRMDIGETE, passo As Action)
+                  passo()
+                  oApp.Messages.Clear()
+                  d.cmdOk.PerformClick()
+                  lstOut.Add(d.tsDati.SelectedTabPageIndex & " " & String.Join("|", oApp.Messages).Replace(vbCrLf, " "))
+                End Sub
+    Assert.True(Genera(Sub(d)
+                         ' The company (a natural person) and the last choices restored.
+                         lstOut.Add(String.Join(",", d.edB32.Text, d.edB33.Text, d.opB34_1.Checked, d.edB38.Enabled, d.edB35.Text, d.edB27.Text, d.edB41.Text,
+                                                d.cbB42.SelectedValue, d.edEmail1.Text, d.edPath.Text = frm.oCleGedi.strPathDic))
+                         Stato(d)
+                         Prova(d, Sub() d.tsDati.SelectedTabPageIndex = 2)
+                         Prova(d, Sub()
+                                    d.edB35.Text = "01/02/1970"
+                                    d.edB27.Text = "12345678900"
+                                  End Sub)
+                         Prova(d, Sub()
+                                    d.edB27.Text = "12345678903"
+                                    d.edB41.Text = ""
+                                  End Sub)
+                         Prova(d, Sub()
+                                    d.ckSelTab.Checked = False
+                                    d.ckB49.Checked = False
+                                    d.ckInviaEmail.Checked = False
+                                    Stato(d)
+                                  End Sub)
+                         Prova(d, Sub()
+                                    d.ckB50.Checked = True
+                                    d.ckB49.Checked = True
+                                    Stato(d)
+                                    d.opA4_1.Checked = True
+                                    d.edB56.Text = "15/01/2026"
+                                  End Sub)
+                         Prova(d, Sub() d.edB52.Text = "RSSMRA70A01F205A")
+                         Prova(d, Sub()
+                                    d.edB52.Text = "RSSMRA70A01F205V"
+                                    d.ckInviaEmail.Checked = True
+                                    d.edEmail1.Text = "studio"
+                                  End Sub)
+                         d.edEmail1.Text = "studio@example.com"
+                         lstOut.Add(d.CheckSelection().ToString())
+                       End Sub, False))
+    Assert.Equal({"Rossi,Maria,True,False,,12345678903,RSSMRA70A01F205V,01,studio@example.com,True",
+                  "True,True,True,False,False,True,True",
+                  "0 ATTENZIONE 'Data di nascita', indicato nel tab 'DATI DEL CONTRIBUENTE': campo obbligatorio.",
+                  "0 ATTENZIONE 'Partita Iva', indicato nel tab 'DATI DEL CONTRIBUENTE': valore NON corretto.",
+                  "1 ATTENZIONE 'Codice Fiscale', indicato nel tab 'DATI DEL SOGGETTO TENUTO ALLA COMUNICAZIONE': campo obbligatorio.",
+                  "False,False,False,False,True,True,False",
+                  "2 ATTENZIONE 'QUADRO A', indicato nel tab 'IMPEGNO ALLA TRASMISSIONE TELEMATICA': indicare la dichiarazione IVA presentata o le operazioni che formano il plafond.",
+                  "False,False,True,False,False,True,False",
+                  "2 ATTENZIONE 'Codice Fiscale dell'intermediario', indicato nel tab 'IMPEGNO ALLA TRASMISSIONE TELEMATICA': campo obbligatorio.",
+                  "2 ATTENZIONE 'Codice Fiscale dell'intermediario', indicato nel tab 'IMPEGNO ALLA TRASMISSIONE TELEMATICA': valore NON corretto.",
+                  "2 ATTENZIONE 'Indirizzo principale', indicato nel tab 'IMPEGNO ALLA TRASMISSIONE TELEMATICA': valore NON corretto.",
+                  "True"}, lstOut)
+    ' Annulla: no file, no row changed, no setting saved.
+    NothingWritten(strDir)
+    Assert.Equal(6L, Scalar("SELECT count(*) FROM settings"))
+    Assert.Equal("studio@example.com", Scalar("SELECT valore FROM settings WHERE chiave = 'EMail1'"))
   End Sub
 End Class
