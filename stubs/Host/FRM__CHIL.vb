@@ -59,9 +59,16 @@ Public Class FRM__CHIL
     Return Me.Validate()
   End Function
 
-  ''' <summary>Shows what the entity reports: TipoEvento "ERROR" as an error, anything else as information.</summary>
+  Private bChiuso As Boolean
+  Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
+    bChiuso = True
+    MyBase.OnFormClosed(e)
+  End Sub
+
+  ''' <summary>Shows what the entity reports: TipoEvento "ERROR" as an error, anything else as information; a
+  ''' dialog already closed (still attached to the shared entity) shows nothing.</summary>
   Public Overridable Sub GestisciEventiEntity(ByVal sender As Object, ByRef e As NTSEventArgs)
-    If e.Message = "" Then Return
+    If e.Message = "" OrElse bChiuso OrElse IsDisposed Then Return
     If e.TipoEvento.ToUpper = "ERROR" Then oApp.MsgBoxErr(e.Message) Else oApp.MsgBoxInfo(e.Message)
   End Sub
 
