@@ -75,9 +75,16 @@ Public Class CLN__STD
     End Try
   End Function
 
-  ''' <summary>Opens a file (or starts a program) with its arguments; the call goes to the host log too.</summary>
+  ''' <summary>Opens a file (or starts a program) with its arguments; the call goes to the host log too. Off Windows
+  ''' there is no notepad: its file is opened with the system's program; what cannot be started is written to the host log.</summary>
   Public Shared Sub NTSProcessStart(ByVal strFile As String, ByVal strArgs As String)
     CLE__APP.HostLog("NTSProcessStart " & strFile & " " & strArgs)
-    Process.Start(New ProcessStartInfo(strFile, strArgs) With {.UseShellExecute = True})
+    Dim bWindows As Boolean = Environment.OSVersion.Platform = PlatformID.Win32NT
+    If Not bWindows AndAlso strFile.ToLower = "notepad" Then strFile = strArgs : strArgs = ""
+    Try
+      Process.Start(New ProcessStartInfo(strFile, strArgs) With {.UseShellExecute = True})
+    Catch ex As System.ComponentModel.Win32Exception When Not bWindows
+      CLE__APP.HostLog("NTSProcessStart not started: " & ex.Message)
+    End Try
   End Sub
 End Class
