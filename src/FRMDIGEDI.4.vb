@@ -292,6 +292,7 @@ Partial Public Class FRMDIGEDI
           bSplit = False
         End If
         Dim srcDoc As PdfSharp.Pdf.PdfDocument
+        If bSplit Then
         Try
           ' This is opened in Import mode only to test whether PdfSharp can read the file. Only a
           ' PdfReaderException turns splitting off. Any other error goes to the outer Catch, and
@@ -301,6 +302,7 @@ Partial Public Class FRMDIGEDI
           oApp.MsgBoxErr(oApp.Tr(Me, 129972961544997598, "ATTENZIONE" & vbCrLf & "Il file ricevuta telematico è un PDF di versione non compatibile con l'operazione di spezzettamento, per tale motivo non sarà spezzato."))
           bSplit = False
         End Try
+        End If
       End If
 
       ' Every row is set to "R" even when splitting is off or failed. In that case di_rictel gets
