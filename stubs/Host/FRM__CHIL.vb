@@ -18,6 +18,11 @@ Public Class FRM__CHIL
   Public dttSmartArt As New DataTable
   Public NTSLastControlFocussed As Control
 
+  ' The host's child forms see their keys first (F5 zoom and the like in their KeyDown).
+  Public Sub New()
+    KeyPreview = True
+  End Sub
+
   ''' <summary>A form of the named type from the caller's assembly.</summary>
   Public Function NTSNewFormModal(ByVal strNome As String) As Form
     Return CType(Activator.CreateInstance(Me.GetType().Assembly.GetType("SytaVan." & strNome, True)), Form)
