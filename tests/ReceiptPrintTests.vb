@@ -182,6 +182,43 @@ Public Class ReceiptPrintTests
   End Sub
 
   <Fact>
+  Public Sub F5InTheFileFieldPicksTheReceipt()
+    Dim strRic As String = Pdf("ricevuta.pdf", 300)
+    AddInviata(1, 2001, "I")
+    ApriSel("F", 0)
+    Dim strScelto As String = Nothing
+    OnDialog(Of FRMDIASRI)(Sub(d)
+                             Dim tm As New Timer With {.Interval = 100}
+                             AddHandler tm.Tick, Sub()
+                                                   Dim fd As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso Not TypeOf f Is FRM__CHIL)
+                                                   If fd Is Nothing Then Return
+                                                   tm.Stop()
+                                                   Dim aCtl As List(Of Control) = Figli(fd)
+                                                   aCtl.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strRic
+                                                   aCtl.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                                 End Sub
+                             tm.Start()
+                             d.edFileric.Focus()
+                             Dim m As New Message With {.HWnd = d.edFileric.Handle, .Msg = &H100, .WParam = New IntPtr(Keys.F5)}
+                             GetType(Control).GetMethod("ProcessKeyMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.edFileric, {m})
+                             tm.Dispose()
+                             strScelto = d.edFileric.Text
+                             d.cmdAnnulla.PerformClick()
+                           End Sub)
+    frm.tlbAssegnaricevuta.PerformClick()
+    Assert.Equal(strRic, strScelto)
+  End Sub
+
+  Private Function Figli(ByVal c As Control) As List(Of Control)
+    Dim l As New List(Of Control)
+    For Each f As Control In c.Controls
+      l.Add(f)
+      l.AddRange(Figli(f))
+    Next
+    Return l
+  End Function
+
+  <Fact>
   Public Sub ReceiptNotAPdfOrUnreadableIsNotSplit()
     Dim strTxt As String = Path.Combine(strDir, "ricevuta.txt")
     File.WriteAllText(strTxt, "ricevuta")
