@@ -47,8 +47,8 @@ Public Class ReceiptPrintTests
                  "26010100000000000" & strLast6, If(strFiledic, Pdf("dic" & nNumero & ".pdf", 595)), strRictel, nNumero)
   End Sub
 
-  Private Function Col(ByVal nNumero As Integer, ByVal strCol As String, Optional ByVal strTipo As String = "F") As Object
-    Return Scalar("SELECT " & strCol & " FROM dichint WHERE di_tipo = @p0 AND di_numero = @p1", strTipo, nNumero)
+  Private Function Col(ByVal nNumero As Integer, ByVal strCol As String) As Object
+    Return Scalar("SELECT " & strCol & " FROM dichint WHERE di_tipo = 'F' AND di_numero = @p0", nNumero)
   End Function
 
   ' Opens the customers or suppliers and ticks the rows given.
