@@ -238,7 +238,7 @@ Public Class FRMDIGENE
     ''' </summary>
     Public Overridable Sub edDescr_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles edDescr.KeyDown
         ' legge e conferma contenuto nel form esterno
-        If e.Alt = True And e.Control = False And e.KeyValue = Keys.F1 Then
+        If e.Alt = True And e.Control = False And e.KeyCode = Keys.F1 Then
             If Me.EsplodiCella(edDescr, lbDescr) Then
                 e.Handled = True
             End If
