@@ -122,4 +122,83 @@ Public Class CreateTests
     Next
     Assert.Equal(0L, Scalar("SELECT count(*) FROM dichint"))
   End Sub
+
+  ' Types a value into the editor and leaves it, as the user does.
+  Private Shared Sub Scrivi(ByVal ed As Control, ByVal strText As String, ByVal edNext As Control)
+    ed.Focus()
+    Application.DoEvents()
+    ed.Text = strText
+    edNext.Focus()
+    Application.DoEvents()
+  End Sub
+
+  <Fact>
+  Public Sub CodiciValidatiDallaEntity()
+    Dim aRis As New List(Of String)
+    frm = OpenMain(oApp)
+    Apri(frm, "C")
+    OnDialog(Of FRMDIGENE)(Sub(d)
+                             Scrivi(d.edCodlsel, "1", d.edDatdic)
+                             aRis.Add(d.edCodlsel.Text & "|" & d.lbXxCodlsel.Text)
+                             Scrivi(d.edCodlsel, "9", d.edDatdic)
+                             aRis.Add(d.edCodlsel.Text & "|" & d.lbXxCodlsel.Text)
+                             d.opSingoloforn.Checked = True
+                             Scrivi(d.edConto, "1002", d.edDatdic)
+                             aRis.Add(d.edConto.Text & "|" & d.lbXxConto.Text)
+                             Scrivi(d.edConto, "2001", d.edDatdic)
+                             aRis.Add(d.edConto.Text & "|" & d.lbXxConto.Text)
+                             Scrivi(d.edCodese, "8", d.edDatdic)
+                             aRis.Add(d.edCodese.Text & "|" & d.lbXxCodese.Text)
+                             Scrivi(d.edCodese, "99", d.edDatdic)
+                             aRis.Add(d.edCodese.Text & "|" & d.lbXxCodese.Text)
+                             d.cmdAnnulla.PerformClick()
+                           End Sub)
+    Premi(frm.grDich, Keys.F2)
+    Assert.Equal({"1|LISTA CLIENTI", "0|", "1002|CLIENTE DUE SRL", "0|", "8|Non imponibile art. 8 c.1 lett. c", "8|Non imponibile art. 8 c.1 lett. c"}, aRis)
+  End Sub
+
+  ' Answers the larger editor (BigBox, a plain FRM__CHIL) with the text, then closes it.
+  Private Shared Sub InBigBox(ByVal strText As String)
+    Dim tm As New Timer With {.Interval = 50}
+    AddHandler tm.Tick, Sub()
+                          Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType() Is GetType(FRM__CHIL) AndAlso x.Visible)
+                          If f Is Nothing Then Return
+                          tm.Dispose()
+                          Dim stack As New Stack(Of Control)({f})
+                          While stack.Count > 0
+                            Dim c As Control = stack.Pop()
+                            If TypeOf c Is NTSMemoBox Then c.Text = strText
+                            For Each ch As Control In c.Controls
+                              stack.Push(ch)
+                            Next
+                          End While
+                          f.Close()
+                        End Sub
+    tm.Start()
+  End Sub
+
+  <Fact>
+  Public Sub CreaSingolaFornitoreConDescrizioneEstesa()
+    frm = OpenMain(oApp)
+    Apri(frm, "F")
+    Crea(Sub(d)
+           d.opSingola.Checked = True
+           d.edDatdic.Text = "01/02/2026"
+           Scrivi(d.edDatainval, "03/02/2026", d.edDatdic)
+           d.edConto.Text = "2002"
+           d.edImporto.Text = "1500"
+           d.edDesmerce.Text = "Acciaio"
+           d.ckEsenzione.Checked = False
+           InBigBox("Fornitura di acciaio" & vbCrLf & "in lastre")
+           Premi(d.edDescr, Keys.Alt Or Keys.F1)
+         End Sub)
+    Assert.Empty(oApp.Messages)
+    Dim r As DataRow = Db().GetTable("SELECT * FROM dichint").Rows(0)
+    Assert.Equal({"F", "1", "2002", "1", "Fornitura di acciaio" & vbCrLf & "in lastre", "1500,00", "Acciaio", "03/02/2026"},
+                 {r("di_tipo"), r("di_numero"), r("di_conto"), r("di_tipodich"), r("di_desope"), r("di_impmaxplaf"), r("di_desmerce"), CDate(r("di_datascad")).ToString("dd/MM/yyyy")}.Select(Function(o) CStr(o)))
+    ' the supplier's registry gets the declaration's own number and date; the exemption code is left alone
+    Dim a As DataRow = Db().GetTable("SELECT * FROM anagra WHERE an_conto = 2002").Rows(0)
+    Assert.Equal({"1", "01/02/2026", "03/02/2026", "1500,00", "0"},
+                 {a("an_dicnum"), CDate(a("an_dicdata")).ToString("dd/MM/yyyy"), CDate(a("an_dicscad")).ToString("dd/MM/yyyy"), a("an_dicimp"), a("an_codese")}.Select(Function(o) CStr(o)))
+  End Sub
 End Class
