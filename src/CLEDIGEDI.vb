@@ -70,8 +70,8 @@ Partial Public Class CLEDIGEDI
   End Sub
 
   Private Function Opzione(ByVal strChiave As String, ByVal strDefault As String) As String
-    Dim dt As DataTable = oCleComm.GetTable("SELECT valore FROM settings WHERE codditt = @p0 AND programma = 'bsdigedi' " & _
-                                            "AND sezione = 'opzioni' AND sottosez = '.' AND chiave = @p1", strDittaCorrente, strChiave.ToLower)
+    Dim dt As DataTable = oCleComm.GetTable("SELECT valore FROM settings WHERE codditt = @p0 AND lower(programma) = 'bsdigedi' " & _
+                                            "AND lower(sezione) = 'opzioni' AND sottosez = '.' AND lower(chiave) = @p1", strDittaCorrente, strChiave.ToLower)
     Return If(dt.Rows.Count = 0, strDefault, CStr(dt.Rows(0)(0)))
   End Function
 
