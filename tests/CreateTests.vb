@@ -197,8 +197,146 @@ Public Class CreateTests
     Assert.Equal({"F", "1", "2002", "1", "Fornitura di acciaio" & vbCrLf & "in lastre", "1500,00", "Acciaio", "03/02/2026"},
                  {r("di_tipo"), r("di_numero"), r("di_conto"), r("di_tipodich"), r("di_desope"), r("di_impmaxplaf"), r("di_desmerce"), CDate(r("di_datascad")).ToString("dd/MM/yyyy")}.Select(Function(o) CStr(o)))
     ' the supplier's registry gets the declaration's own number and date; the exemption code is left alone
-    Dim a As DataRow = Db().GetTable("SELECT * FROM anagra WHERE an_conto = 2002").Rows(0)
-    Assert.Equal({"1", "01/02/2026", "03/02/2026", "1500,00", "0"},
-                 {a("an_dicnum"), CDate(a("an_dicdata")).ToString("dd/MM/yyyy"), CDate(a("an_dicscad")).ToString("dd/MM/yyyy"), a("an_dicimp"), a("an_codese")}.Select(Function(o) CStr(o)))
+    Assert.Equal("1|01/02/2026|03/02/2026|1500|0", Anagra(2002))
+  End Sub
+
+  ' Two customer declarations (1 of 1001 with the customer's number and date, 2 of 1002), opened, the first ticked.
+  Private Sub DueClientiPrimaSelezionata()
+    AddDich("C", 1, 1001)
+    AddDich("C", 2, 1002)
+    Db().Execute("UPDATE dichint SET di_clinum = 'A-1', di_clidata = '2026-01-05' WHERE di_numero = 1")
+    frm = OpenMain(oApp)
+    Apri(frm, "C")
+    frm.grvDich.SetRowCellValue(0, "xx_seleziona", "S")
+  End Sub
+
+  Private Shared Function Anagra(ByVal nConto As Integer) As String
+    Dim a As DataRow = Db().GetTable("SELECT * FROM anagra WHERE an_conto = @p0", nConto).Rows(0)
+    Return String.Join("|", a("an_dicnum"), If(IsDBNull(a("an_dicdata")), "", CDate(a("an_dicdata")).ToString("dd/MM/yyyy")),
+                       If(IsDBNull(a("an_dicscad")), "", CDate(a("an_dicscad")).ToString("dd/MM/yyyy")), CInt(a("an_dicimp")), a("an_codese"))
+  End Function
+
+  <Fact>
+  Public Sub AggiornaDatiInAnagrafica()
+    DueClientiPrimaSelezionata()
+    oApp.Inputs.Enqueue("8")
+    frm.tlbAggiornadati.PerformClick()
+    Assert.True(oApp.Said("Operazione completata con successo."))
+    Assert.Equal("A-1|05/01/2026|31/12/2026|1000|8", Anagra(1001))
+    Assert.Equal("|||0|0", Anagra(1002))
+    Assert.Equal("8", Scalar("SELECT valore FROM settings WHERE lower(chiave) = 'codese'"))
+  End Sub
+
+  <Fact>
+  Public Sub AggiornaDatiChiedeDiNuovoIlCodiceEsenzione()
+    DueClientiPrimaSelezionata()
+    Db().Execute("UPDATE anagra SET an_codese = 5 WHERE an_conto = 1001")
+    For Each s As String In {"otto", "99", ""}
+      oApp.Inputs.Enqueue(s)
+    Next
+    frm.tlbAggiornadati.PerformClick()
+    Assert.Equal(3, oApp.Messages.Where(Function(m) m.Contains("Cod. Esenzione IVA")).Count)
+    Assert.Equal(1, oApp.Messages.Where(Function(m) m = "Inserire un numero.").Count)
+    Assert.Equal("A-1|05/01/2026|31/12/2026|1000|5", Anagra(1001))
+  End Sub
+
+  <Fact>
+  Public Sub AzzeraDatiInAnagrafica()
+    DueClientiPrimaSelezionata()
+    Db().Execute("UPDATE anagra SET an_dicnum = 'X', an_dicdata = '2026-01-01', an_dicscad = '2026-12-31', an_dicimp = 10, an_codese = 8")
+    oApp.Answers.Enqueue(DialogResult.Yes)
+    oApp.Answers.Enqueue(DialogResult.No)
+    frm.tlbAzzeradati.PerformClick()
+    Assert.Equal("|||0|8", Anagra(1001))
+    Assert.Equal("X|01/01/2026|31/12/2026|10|8", Anagra(1002))
+    frm.tlbAzzeradati.PerformClick()
+    Assert.Equal("|||0|0", Anagra(1001))
+    Assert.True(oApp.Said("Operazione completata con successo."))
+  End Sub
+
+  <Fact>
+  Public Sub RileggiAnagrafica()
+    AddDich("C", 1, 1001)
+    AddDich("C", 2, 1002)
+    frm = OpenMain(oApp)
+    Apri(frm, "C")
+    Db().Execute("UPDATE anagra SET an_descr1 = 'NUOVA RAGIONE SRL', an_codfis = '' WHERE an_conto = 1002")
+    frm.tlbAnagrafica.PerformClick()
+    Assert.Equal("Operazione di rilettura delle anagrafiche, eseguita con successo.", oApp.Messages.Single())
+    Assert.Equal("NUOVA RAGIONE SRL", frm.grvDich.GetRowCellValue(1, "xx_conto"))
+    Assert.Equal("12345678903", frm.grvDich.GetRowCellValue(1, "xx_codfis"))
+    Assert.False(frm.oCleGedi.RecordIsChanged())
+  End Sub
+
+  <Fact>
+  Public Sub RileggiAnagraficaParzialeONonEseguita()
+    AddDich("C", 1, 1001)
+    AddDich("C", 2, 9999)
+    frm = OpenMain(oApp)
+    Apri(frm, "C")
+    frm.tlbAnagrafica.PerformClick()
+    Db().Execute("DELETE FROM anagra WHERE an_conto = 1001")
+    frm.tlbAnagrafica.PerformClick()
+    Assert.Equal({"Operazione di rilettura delle anagrafiche, eseguita solo parzialmente.",
+                  "Operazione di rilettura delle anagrafiche, non eseguita."}, oApp.Messages)
+  End Sub
+
+  ' Declaration F 1 of 2001 (fino ad importo, 1000, 10/01-31/12) with ledger rows (42 refers to it, 43 and 45 do not,
+  ' 44 has no VAT, 46 is out of the period) and two warehouse documents that refer to it; Movimenti opened on it.
+  Private Sub Movimenti(ByVal strTipodich As String, ByVal bMag As Boolean, ByVal test As Action(Of FRMDIMODI))
+    AddDich("F", 1, 2001, strTipodich)
+    For Each r In {({42, "2026-03-10", 2001, 8, 300, "F"}), ({43, "2026-03-11", 2001, 8, 200, ""}), ({44, "2026-03-12", 2001, 0, 50, ""}),
+                   ({45, "2026-03-13", 2002, 8, 70, ""}), ({46, "2025-12-01", 2001, 8, 90, ""})}
+      Db().Execute("INSERT INTO prinot (codditt, pn_numreg, pn_riga, pn_datreg, pn_conto, pn_codiva, pn_imponib, pn_annpar, pn_alfpar, pn_numpar, " &
+                   "pn_dictipo, pn_dicanno, pn_dicnum) VALUES ('PROVA', @p0, 1, @p1::timestamp, @p2, @p3, @p4, 2026, 'A', 7, @p5, 2026, 1)", r)
+    Next
+    Db().Execute("INSERT INTO testmag (codditt, tm_tipork, tm_anno, tm_serie, tm_numdoc, tm_datdoc, tm_conto, tm_totdoc, tm_dictipo, tm_dicanno, tm_dicnum) " &
+                 "VALUES ('PROVA', 'A', 2026, ' ', 57, '2026-03-10', 2001, 366, 'F', 2026, 1), ('PROVA', 'D', 2026, 'B', 58, '2026-03-20', 2001, 10, 'F', 2026, 1)")
+    If bMag Then Db().Execute("INSERT INTO settings (codditt, programma, sezione, sottosez, chiave, valore) VALUES ('PROVA', 'BSDIGEDI', 'OPZIONI', '.', 'Collega_MG_DI', '-1')")
+    frm = OpenMain(oApp)
+    Apri(frm, "F")
+    OnDialog(Of FRMDIMODI)(Sub(d)
+                             test(d)
+                             d.tlbEsci.PerformClick()
+                           End Sub)
+    frm.tlbMovimenti.PerformClick()
+  End Sub
+
+  Private Shared Function Log() As String()
+    Return If(IO.File.Exists(CLE__APP.HostLogFile), IO.File.ReadAllLines(CLE__APP.HostLogFile), {})
+  End Function
+
+  <Fact>
+  Public Sub MovimentiDellaDichiarazione()
+    Dim aRis As New List(Of Object)
+    Dim nLog As Integer = Log().Length
+    Movimenti("2", True, Sub(d)
+                     aRis.AddRange({d.grvDich.GetRowCellValue(0, "xx_impeva"), d.grvDich.GetRowCellValue(0, "xx_impres"), d.xx_impres.Visible})
+                     aRis.Add(d.grvPrin.RowCount)
+                     d.grPrin.Focus()
+                     d.tlbApriMov.PerformClick()
+                     d.tlbFlusso.PerformClick()
+                     d.ckTutti.Checked = True
+                     aRis.Add(String.Join(",", Enumerable.Range(0, d.grvPrin.RowCount).Select(Function(i) d.grvPrin.GetRowCellValue(i, "pn_numreg"))))
+                     aRis.Add(d.grvTest.RowCount)
+                     d.grvTest.FocusedRowHandle = 1
+                     d.grTest.Focus()
+                     d.tlbApriMov.PerformClick()
+                     d.tlbFlusso.PerformClick()
+                   End Sub)
+    Assert.Empty(oApp.Messages)
+    Assert.Equal(New Object() {300D, 700D, True, 1, "42,43", 2}, aRis.ToArray())
+    Assert.Equal({"RunChild BSCGPRIN|CLSCGPRIN|Gestione prima nota|PROVA||BNCGPRIN|APRI;10/03/2026;000042|True|True",
+                  "RunChild BS__FLDO|CLS__FLDO|Navigazione Documentale|PROVA|||APRI; ;0000; ;000000000;000000000;10/03/2026;000000042;0001;2026;A;000000007;0000;5|True|True",
+                  "RunChild BSVEFDIN|CLSVEFDIN|Fatturazione differita interattiva|PROVA|||APRI;D;2026;B;000000058;|True|True",
+                  "RunChild BS__FLDO|CLS__FLDO|Navigazione Documentale|PROVA|||APRI;D;2026;B;000000058;000002001;20/03/2026;000000000;0000;0000; ;000000000;0000;1|True|True"},
+                 Log().Skip(nLog).Select(Function(l) l.Substring(20)))
+  End Sub
+
+  <Fact>
+  Public Sub MovimentiPeriodicaSenzaMagazzino()
+    Dim aRis As New List(Of Boolean)
+    Movimenti("3", False, Sub(d) aRis.AddRange({d.di_impmaxplaf.Visible, d.xx_impeva.Visible, d.xx_impres.Visible, d.pnGri2.Visible, d.grvPrin.RowCount = 1}))
+    Assert.Equal({False, False, False, False, True}, aRis)
   End Sub
 End Class
