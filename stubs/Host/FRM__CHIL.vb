@@ -27,6 +27,15 @@ Public Class FRM__CHIL
     Return NTSNewFormModal(strNome)
   End Function
 
+  ''' <summary>Esc closes a child form shown as a dialog (the larger editor of FRMDIGENE tells the user so).</summary>
+  Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
+    If keyData = Keys.Escape AndAlso Modal Then
+      Close()
+      Return True
+    End If
+    Return MyBase.ProcessDialogKey(keyData)
+  End Function
+
   ''' <summary>Shows and enables a control, grid column or toolbar item.</summary>
   Public Sub GctlSetVisEnab(ByVal oControl As Object, ByVal bPar As Boolean)
     oControl.Visible = True
