@@ -157,22 +157,20 @@ Public Class CreateTests
     Assert.Equal({"1|LISTA CLIENTI", "0|", "1002|CLIENTE DUE SRL", "0|", "8|Non imponibile art. 8 c.1 lett. c", "8|Non imponibile art. 8 c.1 lett. c"}, aRis)
   End Sub
 
-  ' Answers the larger editor (BigBox, a plain FRM__CHIL) with the text, then closes it.
+  ' Answers the larger editor (BigBox, a plain FRM__CHIL) with the text, then leaves it with Esc.
   Private Shared Sub InBigBox(ByVal strText As String)
     Dim tm As New Timer With {.Interval = 50}
     AddHandler tm.Tick, Sub()
                           Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType() Is GetType(FRM__CHIL) AndAlso x.Visible)
                           If f Is Nothing Then Return
                           tm.Dispose()
-                          Dim stack As New Stack(Of Control)({f})
-                          While stack.Count > 0
-                            Dim c As Control = stack.Pop()
-                            If TypeOf c Is NTSMemoBox Then c.Text = strText
-                            For Each ch As Control In c.Controls
-                              stack.Push(ch)
-                            Next
-                          End While
-                          f.Close()
+                          Dim ed As NTSMemoBox = f.Controls.Cast(Of Control).SelectMany(Function(p) p.Controls.Cast(Of Control)).OfType(Of NTSMemoBox).Single()
+                          ed.Text = strText
+                          ' Esc, as the editor tells the user; when Esc is not taken the text is dropped (and the editor closed, not to hang)
+                          If Not CBool(GetType(Control).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ed, {Keys.Escape})) Then
+                            ed.Text = ""
+                            f.Close()
+                          End If
                         End Sub
     tm.Start()
   End Sub
