@@ -236,6 +236,7 @@ Public Class CreateTests
     Assert.Equal(3, oApp.Messages.Where(Function(m) m.Contains("Cod. Esenzione IVA")).Count)
     Assert.Equal(1, oApp.Messages.Where(Function(m) m = "Inserire un numero.").Count)
     Assert.Equal("A-1|05/01/2026|31/12/2026|1000|5", Anagra(1001))
+    Assert.Equal("0", Scalar("SELECT valore FROM settings WHERE lower(chiave) = 'codese'"))
   End Sub
 
   <Fact>
@@ -279,7 +280,7 @@ Public Class CreateTests
                   "Operazione di rilettura delle anagrafiche, non eseguita."}, oApp.Messages)
   End Sub
 
-  ' Declaration F 1 of 2001 (fino ad importo, 1000, 10/01-31/12) with ledger rows (42 refers to it, 43 and 45 do not,
+  ' Declaration F 1 of 2001 (of type strTipodich, 1000, 10/01-31/12) with ledger rows (42 refers to it, 43 and 45 do not,
   ' 44 has no VAT, 46 is out of the period) and two warehouse documents that refer to it; Movimenti opened on it.
   Private Sub Movimenti(ByVal strTipodich As String, ByVal bMag As Boolean, ByVal test As Action(Of FRMDIMODI))
     AddDich("F", 1, 2001, strTipodich)
