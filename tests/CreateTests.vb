@@ -322,13 +322,16 @@ Public Class CreateTests
                      d.grTest.Focus()
                      d.tlbApriMov.PerformClick()
                      d.tlbFlusso.PerformClick()
+                     d.grvTest.FocusedRowHandle = 0
+                     d.tlbApriMov.PerformClick()
                    End Sub)
     Assert.Empty(oApp.Messages)
     Assert.Equal(New Object() {300D, 700D, True, 1, "42,43", 2}, aRis.ToArray())
     Assert.Equal({"RunChild BSCGPRIN|CLSCGPRIN|Gestione prima nota|PROVA||BNCGPRIN|APRI;10/03/2026;000042|True|True",
                   "RunChild BS__FLDO|CLS__FLDO|Navigazione Documentale|PROVA|||APRI; ;0000; ;000000000;000000000;10/03/2026;000000042;0001;2026;A;000000007;0000;5|True|True",
                   "RunChild BSVEFDIN|CLSVEFDIN|Fatturazione differita interattiva|PROVA|||APRI;D;2026;B;000000058;|True|True",
-                  "RunChild BS__FLDO|CLS__FLDO|Navigazione Documentale|PROVA|||APRI;D;2026;B;000000058;000002001;20/03/2026;000000000;0000;0000; ;000000000;0000;1|True|True"},
+                  "RunChild BS__FLDO|CLS__FLDO|Navigazione Documentale|PROVA|||APRI;D;2026;B;000000058;000002001;20/03/2026;000000000;0000;0000; ;000000000;0000;1|True|True",
+                  "RunChild BSVEBOLL|CLSVEBOLL|Gestione documenti|PROVA|||APRI;A;2026; ;000000057;|True|True"},
                  Log().Skip(nLog).Select(Function(l) l.Substring(20)))
   End Sub
 
