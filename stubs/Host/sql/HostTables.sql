@@ -106,3 +106,4 @@ CREATE TABLE IF NOT EXISTS testmag (
   tm_dicnum  integer     NOT NULL DEFAULT 0,
   PRIMARY KEY (codditt, tm_tipork, tm_anno, tm_serie, tm_numdoc)
 );
+INSERT INTO tabanaz (codditt, tb_azrags1) VALUES ('PROVA', 'PROVA') ON CONFLICT DO NOTHING;
