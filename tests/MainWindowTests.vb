@@ -30,11 +30,25 @@ Public Class MainWindowTests
     AddDich("F", 2, 2002)
     AddDich("C", 1, 1001)
     frm = OpenMain(oApp)
-    Apri(frm, "F")
+    Dim nShown As Integer, strAnno As String = ""
+    OnDialog(Of FRMDISEDI)(Sub(d)
+                             ' The dialog shows the controls its fields hold, built once, with the current year.
+                             nShown = Controls(d).Count(Function(c) c.Name = "edAnno")
+                             strAnno = d.edAnno.Text
+                             d.edAnno.Text = Anno.ToString()
+                             d.cmdOk.PerformClick()
+                           End Sub)
+    frm.tlbApri.PerformClick()
+    Assert.Equal(1, nShown)
+    Assert.Equal(Now.Year.ToString(), strAnno)
     Assert.Equal(1, frm.nStato)
     Assert.Equal(2, frm.grvDich.RowCount)
     Assert.Equal("FORNITORE UNO SRL", frm.grvDich.GetRowCellValue(0, "xx_conto"))
     Assert.False(frm.tlbApri.Enabled)
     Assert.True(IO.Directory.Exists(IO.Path.Combine(oApp.OfficeDir, "DIC", Anno.ToString())))
   End Sub
+
+  Private Shared Function Controls(ByVal c As Control) As IEnumerable(Of Control)
+    Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Controls(x)))
+  End Function
 End Class
