@@ -179,7 +179,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
         If value Is m_Grid Then Return
         m_Grid = value
         Dgv = value.Dgv
-        AddHandler Dgv.RowLeave, Sub() m_DgvMoving = Dgv.ContainsFocus
+        ' The DataGridView moves its current cell after raising MouseDown, whether or not it held the focus.
+        AddHandler Dgv.MouseDown, Sub() m_DgvMoving = True
+        AddHandler Dgv.MouseUp, Sub() m_DgvMoving = False
+        AddHandler Dgv.RowLeave, Sub() m_DgvMoving = m_DgvMoving OrElse Dgv.ContainsFocus
         AddHandler Dgv.Leave, Sub() m_DgvMoving = False
         AddHandler Dgv.CurrentCellChanged, Sub()
                                              m_DgvMoving = False
