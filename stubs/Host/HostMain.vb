@@ -38,11 +38,12 @@ Public Module HostMain
     Return CType(frm, Form)
   End Function
 
-  Public Sub Main()
+  ''' <summary>The first argument, when given, is the call parameter handed to the module (e.g. "F;2026;3").</summary>
+  Public Sub Main(ByVal args() As String)
     Application.EnableVisualStyles()
     Application.SetCompatibleTextRenderingDefault(False)
     Try
-      Dim frm As Form = OpenModule(CreateMenu())
+      Dim frm As Form = OpenModule(CreateMenu(), If(args.Length = 0, Nothing, New CLE__CLDP With {.strParam = args(0)}))
       If frm IsNot Nothing Then Application.Run(frm)
     Catch ex As Exception
       MessageBox.Show(ex.Message, "SytaVan", MessageBoxButtons.OK, MessageBoxIcon.Error)
