@@ -41,7 +41,7 @@ Partial Public Class CLEDIGEDI
   Public strSmtpServer As String = "localhost", nSmtpPort As Integer = 25, strSmtpMittente As String = ""
 
   ' Registry data the forms read beside each declaration (a = anagra of d.di_conto).
-  Private Const XX_ANAGRA As String = "'N' AS xx_seleziona, a.an_descr1 AS xx_conto, a.an_descr1 AS xx_descr1, " & _
+  Private Const XX_ANAGRA As String = "'N' AS xx_seleziona, a.an_descr1 AS xx_conto, " & _
     "a.an_pariva AS xx_pariva, COALESCE(NULLIF(trim(a.an_codfis), ''), a.an_pariva) AS xx_codfis, " & _
     "CASE WHEN a.an_tpsogiva = 'D' THEN 'S' ELSE 'N' END AS xx_tpsogiva, a.an_persfg AS xx_persfg, " & _
     "a.an_cognome AS xx_cognome, a.an_nome AS xx_nome, a.an_sesso AS xx_sesso, d.di_filedic AS xx_filedic"
@@ -113,6 +113,8 @@ Partial Public Class CLEDIGEDI
         strDittaCorrente, TipoSogg(), nSediAnno, strSediStatoinvio, nSediIdinvio, strSediIntegr)
       dt.TableName = "DICHINT"
       dt.Columns("xx_seleziona").DefaultValue = "N"
+      ' The subject's name, read as xx_descr1 too, follows what Rileggi anagrafica refreshes in xx_conto.
+      dt.Columns.Add("xx_descr1", GetType(String), "xx_conto")
       ds = New DataSet
       ds.Tables.Add(dt)
       dsShared = ds

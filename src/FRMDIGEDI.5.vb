@@ -403,6 +403,8 @@ Partial Public Class FRMDIGEDI
             ' The telematic filter group only applies to supplier declarations.
             If Me.opCliente.Checked Then
                 Me.fmTelematico.Visible = False
+            Else
+                Me.fmTelematico.Visible = True
             End If
 
 

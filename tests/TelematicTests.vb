@@ -188,6 +188,18 @@ Public Class TelematicTests
   End Sub
 
   <Fact>
+  Public Sub RileggiAnagraficaReachesTheCheckLog()
+    Db().Execute("UPDATE anagra SET an_pariva = NULL WHERE an_conto = 2001")
+    AddDich("F", 1, 2001)
+    Open()
+    Db().Execute("UPDATE anagra SET an_descr1 = 'NUOVO NOME SRL' WHERE an_conto = 2001")
+    frm.tlbAnagrafica.PerformClick()
+    frm.tlbSelezionaTutto.PerformClick()
+    Assert.False(Genera(Sub(d) d.ckB49.Checked = True))
+    Assert.Equal("ERRORE: FORNITORE: 2001 - 'NUOVO NOME SRL', manca la PARTITA IVA.", File.ReadAllLines(Path.Combine(oApp.ErrorLogDir, "BNDIGEDI.LOG")).Last())
+  End Sub
+
+  <Fact>
   Public Sub ReceiptStatusOrNoPlafondStopsItBeforeTheDialog()
     AddDich("F", 1, 2001, "1", "I")
     AddDich("F", 2, 2002)
