@@ -269,8 +269,9 @@ Partial Public Class FRMDIGEDI
 #Region " File: Ripristina "
     Overridable Sub tlbRipristina_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbRipristina.ItemClick
         Try
-            ' Pending edits are saved before the grid is cleared back to state 0.
-            Me.Salva()
+            ' Pending edits are saved before the grid is cleared back to state 0; a failed save keeps
+            ' the grid open with its edits.
+            If Not Me.Salva() Then Exit Sub
             Me.SetStato(0)
         Catch ex As Exception
             Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)

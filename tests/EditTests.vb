@@ -133,10 +133,12 @@ Public Class EditTests
     Assert.True(oApp.Said("assente_t3"))
     Assert.Equal(0, frm.grvDich.FocusedRowHandle)
     Assert.Equal(DataRowState.Modified, frm.grvDich.GetDataRow(0).RowState)
-    ' Salva and closing the form: refused too, the form stays open.
+    ' Salva, Chiudi and closing the form: refused too, the list and the form stay open.
     oApp.Messages.Clear()
     frm.tlbRecordSalva.PerformClick()
     Assert.True(oApp.Said("assente_t3"))
+    Press(Keys.F8)
+    Assert.Equal(1, frm.nStato)
     frm.tlbEsci.PerformClick()
     Assert.False(frm.IsDisposed)
     Assert.Equal("", Stored("di_desmerce", 1))
