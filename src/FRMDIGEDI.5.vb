@@ -412,6 +412,7 @@ Partial Public Class FRMDIGEDI
 
             If Not Me.oCleGedi.Apri(dsDich) Then
                 Me.Close()
+                GoTo uscita_senza_msg
             End If
 
             Me.dcDich.DataSource = Me.dsDich.Tables("DICHINT")

@@ -57,7 +57,10 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
                 drAtt = dsDich.Tables("DICHINT").Select("", "")
 
                 ok = oCleGedi.Apri(dsDich)
-                If Not ok Then Me.Close()
+                If Not ok Then
+                    Me.Close()
+                    Return False
+                End If
 
                 ' The grid and binding source are detached while the table is reloaded and
                 ' reattached afterwards, and the old position is restored.
@@ -120,6 +123,7 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
                             pr.StartInfo.FileName = CLN__STD.NTSCStr(drTmp("di_filedic"))
                             pr.StartInfo.Verb = "Print"
                             pr.Start()
+                            pr.Dispose()
                             pr = Nothing
                         End If
                     End If

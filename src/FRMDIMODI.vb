@@ -174,6 +174,7 @@ Partial Public Class FRMDIMODI
             ' linked to the warehouse, TESTMAG.
             If Not oCleGedi.ApriModi(dsDich) Then
                 Me.Close()
+                Exit Sub
             End If
             dcDich.DataSource = dsDich.Tables("DICHINT")
 

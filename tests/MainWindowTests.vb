@@ -46,6 +46,13 @@ Public Class MainWindowTests
     Assert.Equal("FORNITORE UNO SRL", frm.grvDich.GetRowCellValue(0, "xx_conto"))
     Assert.False(frm.tlbApri.Enabled)
     Assert.True(IO.Directory.Exists(IO.Path.Combine(oApp.OfficeDir, "DIC", Anno.ToString())))
+    ' Closed, then opened again while the declarations cannot be read: the form closes, says why and nothing more.
+    frm.tlbRipristina.PerformClick()
+    frm.oCleGedi.oCleComm = New CLE__COMM(New Npgsql.NpgsqlConnectionStringBuilder(frm.oCleGedi.oCleComm.ConnectionString) With {.Database = "assente_apri"}.ToString())
+    OnDialog(Of FRMDISEDI)(Sub(d) d.cmdOk.PerformClick())
+    Assert.False(frm.Apri())
+    Assert.True(frm.IsDisposed)
+    Assert.Contains("assente_apri", Assert.Single(oApp.Messages))
   End Sub
 
   Private Shared Function Controls(ByVal c As Control) As IEnumerable(Of Control)
