@@ -209,7 +209,6 @@ Partial Public Class FRMDIGEDI
             Me.Cursor = Cursors.WaitCursor
             For Each mRow In aRows
                 oCleGedi.AzzeraDati(NTSCStr(mRow("di_tipo")), NTSCInt(mRow("di_anno")), NTSCInt(mRow("di_numero")), nGetRows, bIsEsReset)
-                Me.Cursor = Cursors.Default
             Next
             Me.Cursor = Cursors.Default
             oApp.MsgBoxInfo(oApp.Tr(Me, 129972761744896578, "Operazione completata con successo."))

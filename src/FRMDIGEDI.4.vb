@@ -326,8 +326,9 @@ Partial Public Class FRMDIGEDI
           Else
             If Not oCleGedi.SpezzaPdf(drDichint, sNapeFileSplit) Then
               drDichint("di_rictel") = ""
+            Else
+              drDichint("di_rictel") = sNapeFileSplit
             End If
-            drDichint("di_rictel") = sNapeFileSplit
           End If
         Else
           drDichint("di_rictel") = oCleGedi.strAsriFileric

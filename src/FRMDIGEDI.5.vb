@@ -193,6 +193,9 @@ Partial Public Class FRMDIGEDI
 
         Catch ex As Exception
             GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
+        Finally
+            ' The log is stopped on every way out, also when filling TTDICHINT fails.
+            Me.oCleGedi.LogStop()
         End Try
 
     End Sub

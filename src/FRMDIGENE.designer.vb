@@ -360,7 +360,7 @@ Partial Public Class FRMDIGENE
         '
         'edScaddic
         '
-        Me.edScaddic.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.edScaddic.Cursor = System.Windows.Forms.Cursors.Default
         Me.edScaddic.EditValue = "01/01/2000"
         Me.edScaddic.Location = New System.Drawing.Point(136, 61)
         Me.edScaddic.Name = "edScaddic"
@@ -542,7 +542,7 @@ Partial Public Class FRMDIGENE
         '
         'edNumcliente
         '
-        Me.edNumcliente.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.edNumcliente.Cursor = System.Windows.Forms.Cursors.Default
         Me.edNumcliente.EditValue = ""
         Me.edNumcliente.Location = New System.Drawing.Point(76, 23)
         Me.edNumcliente.Name = "edNumcliente"

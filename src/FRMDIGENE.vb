@@ -584,7 +584,7 @@ Public Class FRMDIGENE
                 ' manual edit of edScaddic.
                 If NTSCDate(Me.edScaddic.Text) <> NTSCDate(Me.edDatainval.Text) Then
                     Me.oApp.MsgBoxErr(oApp.Tr(Me, 130131049670425244, "ATTENZIONE" & vbCrLf & "La data di scadenza deve essere uguale alla data di inizio validità."))
-                    Me.edDatdic.Focus()
+                    Me.edScaddic.Focus()
                     Return False
                 End If
             End If
@@ -624,7 +624,7 @@ Public Class FRMDIGENE
 
             If NTSCDate(Me.edDatainval.Text) > NTSCDate(Me.edScaddic.Text) Then
                 Me.oApp.MsgBoxErr(oApp.Tr(Me, 130131049670425230, "ATTENZIONE" & vbCrLf & "La data di inizio validità non può essere successiva alla data di scadenza."))
-                Me.edDatdic.Focus()
+                Me.edDatainval.Focus()
                 Return False
             End If
 

@@ -408,7 +408,7 @@ Partial Class FRMDIGETE
         '
         'ckZipFile
         '
-        Me.ckZipFile.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.ckZipFile.Cursor = System.Windows.Forms.Cursors.Default
         Me.ckZipFile.Location = New System.Drawing.Point(16, 55)
         Me.ckZipFile.Name = "ckZipFile"
         Me.ckZipFile.NTSCheckValue = "S"
