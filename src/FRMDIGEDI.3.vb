@@ -227,14 +227,14 @@ Partial Public Class FRMDIGEDI
         Try
             If Not Salva() Then Exit Sub
             ' With no current row there is no declaration to show movements for.
-            If grvDich.SOLNONEXGetCurrentDataRow() Is Nothing Then Exit Sub
+            If grvDich.NTSGetCurrentDataRow() Is Nothing Then Exit Sub
             ' The movements form gets this same oCleGedi through InitEntity, so the key of the
             ' current declaration is set on it first.
-            oCleGedi.strModiTipo = NTSCStr(grvDich.SOLNONEXGetCurrentDataRow()("di_tipo"))
-            oCleGedi.nModiAnno = NTSCInt(grvDich.SOLNONEXGetCurrentDataRow()("di_anno"))
-            oCleGedi.nModiNumero = NTSCInt(grvDich.SOLNONEXGetCurrentDataRow()("di_numero"))
-            oCleGedi.strModiTipodich = NTSCStr(grvDich.SOLNONEXGetCurrentDataRow()("di_tipodich"))
-            oFrmModi = CType(SOLNONEXNewFormModal("FRMDIMODI"), FRMDIMODI)
+            oCleGedi.strModiTipo = NTSCStr(grvDich.NTSGetCurrentDataRow()("di_tipo"))
+            oCleGedi.nModiAnno = NTSCInt(grvDich.NTSGetCurrentDataRow()("di_anno"))
+            oCleGedi.nModiNumero = NTSCInt(grvDich.NTSGetCurrentDataRow()("di_numero"))
+            oCleGedi.strModiTipodich = NTSCStr(grvDich.NTSGetCurrentDataRow()("di_tipodich"))
+            oFrmModi = CType(NTSNewFormModal("FRMDIMODI"), FRMDIMODI)
             oFrmModi.Init(oMenu, New CLE__CLDP, DittaCorrente, Nothing)
             oFrmModi.InitEntity(oCleGedi)
             oFrmModi.ShowDialog()

@@ -28,10 +28,6 @@ Public Class FRM__CHIL
     Return CType(Activator.CreateInstance(Me.GetType().Assembly.GetType("SytaVan." & strNome, True)), Form)
   End Function
 
-  Public Function SOLNONEXNewFormModal(ByVal strNome As String) As Form
-    Return NTSNewFormModal(strNome)
-  End Function
-
   ''' <summary>Esc closes a child form shown as a dialog (the larger editor of FRMDIGENE tells the user so).</summary>
   Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
     If keyData = Keys.Escape AndAlso Modal Then

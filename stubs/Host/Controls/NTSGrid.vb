@@ -59,10 +59,6 @@ Public Class NTSGridView
     Return GetDataRow(FocusedRowHandle)
   End Function
 
-  Public Function SOLNONEXGetCurrentDataRow() As DataRow
-    Return NTSGetCurrentDataRow()
-  End Function
-
   ''' <summary>Commits the pending edit. Abort when nothing is changed; else Yes, or the user's answer when bAsk.</summary>
   Public Function NTSSalvaRigaCorrente(ByVal dc As BindingSource, ByVal bRecordChanged As Boolean, ByVal bAsk As Boolean) As DialogResult
     CommitEdit()
