@@ -28,8 +28,7 @@ Partial Public Class FRMDIASRI
             NTSScriptExec("InitControls", Me, Nothing)
 
         Catch exc As Exception
-            Dim strUltError As String
-            strUltError = CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
         ' Runs even after an error, because the catch above swallows the exception.
         InitControlsBeginEndInit(Me, True)
@@ -64,7 +63,6 @@ Partial Public Class FRMDIASRI
         Return True
     End Function
     Public Overridable Sub edFileric_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles edFileric.Validated
-        Dim strApp As String = ""
 
         Try
 
@@ -81,8 +79,7 @@ Partial Public Class FRMDIASRI
             End If
 
         Catch exc As Exception
-            Dim strUltError As String
-            strUltError = CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
@@ -92,8 +89,7 @@ Partial Public Class FRMDIASRI
             ValidaLastControl()
             oCleGedi.AvviaFile(Me.edFileric.Text)
         Catch exc As Exception
-            Dim strUltError As String
-            strUltError = CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -101,7 +97,6 @@ Partial Public Class FRMDIASRI
     '   Click del pulsante Ok
     '---------------------------------------------
     Public Overridable Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
-        Dim DT As DataSet = Nothing
 
         Try
             ValidaLastControl()
@@ -115,7 +110,7 @@ Partial Public Class FRMDIASRI
             ' Answering No keeps the dialog open with nothing saved, so the user can untick the
             ' option.
             If Me.ckRinumera.Checked = True Then
-                If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 129972761644894920, "Si conferma la decisione di rinumerare la 2a parte del protocollo invio?" & Chr(13) & Chr(10) & _
+                If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 129972761644894920, "Si conferma la decisione di rinumerare la 2a parte del protocollo invio?" & vbCrLf & _
                                                                                   "In tale caso si consiglia di procedere ad una sua verifica.")) = DialogResult.No Then
                     Exit Sub
 
@@ -134,8 +129,7 @@ Partial Public Class FRMDIASRI
 
             Me.Close()
         Catch exc As Exception
-            Dim strUltError As String
-            strUltError = CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
@@ -155,8 +149,7 @@ Partial Public Class FRMDIASRI
             GctlApplicaDefaultValue(False)
 
         Catch exc As Exception
-            Dim strUltError As String
-            strUltError = CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
@@ -172,15 +165,13 @@ Partial Public Class FRMDIASRI
             End If
 
         Catch exc As Exception
-            Dim strUltError As String
-            strUltError = CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
     End Sub
     Public Overridable Sub RecordZoom()
 
-        Dim oCleBase As New CLE__PATB
 
         Try
 
@@ -211,8 +202,7 @@ Partial Public Class FRMDIASRI
 
 
         Catch exc As Exception
-            Dim strUltError As String
-            strUltError = CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 

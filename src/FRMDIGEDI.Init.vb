@@ -175,7 +175,7 @@ Partial Public Class FRMDIGEDI
             '_________________ Codice estensibile ______________
             NTSScriptExec("InitControls", Me, Nothing)
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
         InitControlsBeginEndInit(Me, True)
     End Sub
@@ -208,7 +208,7 @@ Partial Public Class FRMDIGEDI
             End If
 
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -222,7 +222,7 @@ Partial Public Class FRMDIGEDI
                 e.Handled = True
             End If
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -251,7 +251,7 @@ Partial Public Class FRMDIGEDI
             ' Runs in every state, so the instance id taken in Load is always given back.
             oMenu.ResetTblInstId("TTDICHINT", False, oCleGedi.lInstidTTDichint)
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -261,7 +261,7 @@ Partial Public Class FRMDIGEDI
         Try
             Me.Apri(Nothing)
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -274,7 +274,7 @@ Partial Public Class FRMDIGEDI
             If Not Me.Salva() Then Exit Sub
             Me.SetStato(0)
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -284,7 +284,7 @@ Partial Public Class FRMDIGEDI
         Try
             Me.Salva()
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -292,7 +292,6 @@ Partial Public Class FRMDIGEDI
 #Region " File: Cancella "
     Overridable Sub tlbRecordCancella_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbRecordCancella.ItemClick
         Dim nErr As Integer = 0
-        Dim sError As String = ""
         Try
             ' With no current row there is nothing to delete, and no question is asked.
             If grvDich.NTSGetCurrentDataRow() Is Nothing Then
@@ -315,7 +314,7 @@ Partial Public Class FRMDIGEDI
             End If
 
         Catch ex As Exception
-            sError = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -332,7 +331,7 @@ Partial Public Class FRMDIGEDI
             oCleGedi.Ripristina(dcDich.Position, dcDich.Filter)
             grvDich.NTSRipristinaRigaCorrenteAfter()
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -344,7 +343,7 @@ Partial Public Class FRMDIGEDI
             If Not Salva() Then Exit Sub
             Genera()
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -354,7 +353,7 @@ Partial Public Class FRMDIGEDI
         Try
             oMenu.ReportImposta(Me)
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -366,7 +365,7 @@ Partial Public Class FRMDIGEDI
             ' 1 sends the report to the printer; the screen preview uses 0.
             Stampa(1)
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -377,7 +376,7 @@ Partial Public Class FRMDIGEDI
             If Not Salva() Then Exit Sub
             Stampa(0)
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 #End Region
@@ -391,7 +390,7 @@ Partial Public Class FRMDIGEDI
             ' "S" selects all rows, "N" deselects them and "I" inverts each flag.
             SelDesRighe("S")
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             ' The cursor is reset in Finally so an error during selection never leaves the wait
             ' cursor on.
@@ -405,7 +404,7 @@ Partial Public Class FRMDIGEDI
             Me.Cursor = Cursors.WaitCursor
             SelDesRighe("N")
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -417,7 +416,7 @@ Partial Public Class FRMDIGEDI
             Me.Cursor = Cursors.WaitCursor
             SelDesRighe("I")
         Catch ex As Exception
-            Dim sError As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             Me.Cursor = Cursors.Default
         End Try

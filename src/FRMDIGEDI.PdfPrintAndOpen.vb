@@ -513,7 +513,7 @@ uscita_senza_msg:
 
             ' The current rows are kept before reloading so their selection flags can be carried
             ' over.
-            dsDichOld = CType(Me.dsDich.Tables("DICHINT").[Select]("", ""), DataRow())
+            dsDichOld = Me.dsDich.Tables("DICHINT").Select("", "")
 
             If Not Me.oCleGedi.Apri(Me.dsDich) Then
                 Me.Close()

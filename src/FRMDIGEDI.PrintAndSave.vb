@@ -23,10 +23,8 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
         Dim strWhere As String
         Dim cldp As New CLE__CLDP
         Dim oFrmStam As FRMDISTAM = Nothing
-        Dim ok As Boolean
         Dim nIndex As Integer
         Dim vQ As Object
-        Dim nRet As Integer = 0
         Dim nPos As Integer
         Dim drAtt() As DataRow
 
@@ -50,14 +48,12 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
             nPos = dcDich.Position
             drAtt = oCleGedi.dsShared.Tables("DICHINT").Select("xx_seleziona = 'S'")
             If oFrmStam.bStampa4 Then
-                ok = oCleGedi.AggiornaDatiRevoca(oFrmStam.dtDataStampa, oFrmStam.dtDataRevoca, drAtt)
-                If Not ok Then Return False
+                If Not oCleGedi.AggiornaDatiRevoca(oFrmStam.dtDataStampa, oFrmStam.dtDataRevoca, drAtt) Then Return False
                 ' Snapshot of all current rows with their selection flags, taken before Apri
                 ' reloads dsDich, so the flags can be restored by di_numero afterwards.
                 drAtt = dsDich.Tables("DICHINT").Select("", "")
 
-                ok = oCleGedi.Apri(dsDich)
-                If Not ok Then
+                If Not oCleGedi.Apri(dsDich) Then
                     Me.Close()
                     Return False
                 End If
@@ -96,8 +92,7 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
             ' restored flags.
             drAtt = oCleGedi.dsShared.Tables("DICHINT").Select("xx_seleziona = 'S'")
             For Each drTmp As DataRow In drAtt
-                ok = oCleGedi.RiempiTTDichint(drTmp)
-                If Not ok Then Return False
+                If Not oCleGedi.RiempiTTDichint(drTmp) Then Return False
             Next
 
             strWhere = "{ttdichint.instid} = " & oCleGedi.lInstidTTDichint
@@ -141,11 +136,11 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
                 ' Column 0 of each vQ entry is used as the report handle and column 2 as the
                 ' selection formula template.
                 For nIndex = LBound(vQ, 2) To UBound(vQ, 2)
-                    nRet = oMenu.PESetSelectionFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), CrpeResolveFormula(Me, vQ(2, nIndex), strWhere))
-                    nRet = oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "ANNO", "'" & oCleGedi.nSediAnno & "'")
-                    nRet = oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "DATA_STAMPA", "'" & oFrmStam.dtDataStampa & "'")
+                    oMenu.PESetSelectionFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), CrpeResolveFormula(Me, vQ(2, nIndex), strWhere))
+                    oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "ANNO", "'" & oCleGedi.nSediAnno & "'")
+                    oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "DATA_STAMPA", "'" & oFrmStam.dtDataStampa & "'")
 
-                    nRet = oMenu.ReportPEVai(CLN__STD.NTSCInt(vQ(0, nIndex)))
+                    oMenu.ReportPEVai(CLN__STD.NTSCInt(vQ(0, nIndex)))
                 Next nIndex
             End If
 
@@ -153,15 +148,15 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
                 vQ = oMenu.ReportPEInit(oApp.Ditta, Me, "BSDIGEDI", "Reports3", " ", 0, nDestin, "BSDIGED3.RPT", False, "Stampa registro dichiarazioni emesse", False)
                 If vQ Is Nothing Then Return False
                 For nIndex = LBound(vQ, 2) To UBound(vQ, 2)
-                    nRet = oMenu.PESetSelectionFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), CrpeResolveFormula(Me, vQ(2, nIndex), strWhere))
-                    nRet = oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "ANNO", "'" & oCleGedi.nSediAnno & "'")
-                    nRet = oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "DATA_STAMPA", "'" & oFrmStam.dtDataStampa & "'")
+                    oMenu.PESetSelectionFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), CrpeResolveFormula(Me, vQ(2, nIndex), strWhere))
+                    oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "ANNO", "'" & oCleGedi.nSediAnno & "'")
+                    oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "DATA_STAMPA", "'" & oFrmStam.dtDataStampa & "'")
                     ' Unlike the quoted string formulas, the starting number is passed without
                     ' quotes.
-                    nRet = oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "NUMERO_PARTENZA", CLN__STD.NTSCStr(oFrmStam.nNumPartenza))
+                    oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "NUMERO_PARTENZA", CLN__STD.NTSCStr(oFrmStam.nNumPartenza))
                     ' "F" when bSediFornitore is set, otherwise "C".
-                    nRet = oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "TIPO_CF", "'" & CLN__STD.NTSCStr(IIf(oCleGedi.bSediFornitore, "F", "C")) & "'")
-                    nRet = oMenu.ReportPEVai(CLN__STD.NTSCInt(vQ(0, nIndex)))
+                    oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "TIPO_CF", "'" & CLN__STD.NTSCStr(IIf(oCleGedi.bSediFornitore, "F", "C")) & "'")
+                    oMenu.ReportPEVai(CLN__STD.NTSCInt(vQ(0, nIndex)))
                 Next nIndex
             End If
 
@@ -172,10 +167,10 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
                 vQ = oMenu.ReportPEInit(oApp.Ditta, Me, "BSDIGEDI", "Reports4", " ", 0, nDestin, "BSDIGED4.RPT", False, "Stampa lettere di revoca", False)
                 If vQ Is Nothing Then Return False
                 For nIndex = LBound(vQ, 2) To UBound(vQ, 2)
-                    nRet = oMenu.PESetSelectionFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), CrpeResolveFormula(Me, vQ(2, nIndex), strWhere))
-                    nRet = oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "ANNO", "'" & oCleGedi.nSediAnno & "'")
-                    nRet = oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "DATA_STAMPA", "'" & oFrmStam.dtDataStampa & "'")
-                    nRet = oMenu.ReportPEVai(CLN__STD.NTSCInt(vQ(0, nIndex)))
+                    oMenu.PESetSelectionFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), CrpeResolveFormula(Me, vQ(2, nIndex), strWhere))
+                    oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "ANNO", "'" & oCleGedi.nSediAnno & "'")
+                    oMenu.PESetFormula(CLN__STD.NTSCInt(vQ(0, nIndex)), "DATA_STAMPA", "'" & oFrmStam.dtDataStampa & "'")
+                    oMenu.ReportPEVai(CLN__STD.NTSCInt(vQ(0, nIndex)))
                 Next nIndex
             End If
 
@@ -184,7 +179,7 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
         Catch ex As Exception
             ' After an error the Return True is skipped, so the caller gets False. Finally still
             ' disposes the dialog and stops the log.
-            Dim strMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Exit Try
         Finally
             If Not oFrmStam Is Nothing Then oFrmStam.Dispose()
@@ -195,14 +190,12 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
     End Function
 
     Public Overridable Function Salva() As Boolean
-        Dim ok As DialogResult
 
         Try
 
             ' Commits the value still in the active editor before checking for changes.
             ValidaLastControl()
-            ok = grvDich.NTSSalvaRigaCorrente(dcDich, oCleGedi.RecordIsChanged, False)
-            Select Case ok
+            Select Case grvDich.NTSSalvaRigaCorrente(dcDich, oCleGedi.RecordIsChanged, False)
                 Case Windows.Forms.DialogResult.Yes
                     If Not GctlControllaOutNotEqual() Then Return False
                     If Not oCleGedi.Salva(False, Nothing) Then Return False
@@ -219,7 +212,7 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
             Return True
 
         Catch ex As Exception
-            Dim strMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Exit Try
         End Try
     End Function
@@ -285,7 +278,7 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
             End If
 
         Catch ex As Exception
-            Dim strMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Exit Try
         End Try
     End Sub
@@ -305,7 +298,7 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
             Next
 
         Catch ex As Exception
-            Dim strMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Exit Try
         End Try
     End Sub
@@ -341,7 +334,7 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
             Return True
 
         Catch ex As Exception
-            Dim strMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Exit Try
         End Try
     End Function
@@ -355,7 +348,7 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
             lw1 = New StreamWriter(strPath, False, System.Text.Encoding.GetEncoding(1252)) With {.NewLine = vbCrLf}
 
         Catch ex As Exception
-            Dim strMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Exit Try
         End Try
     End Sub
@@ -369,7 +362,7 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
             lw1.Close()
 
         Catch ex As Exception
-            Dim strMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Exit Try
         End Try
     End Sub
@@ -383,7 +376,7 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
             lw1.WriteLine(strRiga)
 
         Catch ex As Exception
-            Dim strMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Exit Try
         End Try
     End Sub
@@ -415,7 +408,7 @@ Partial Public Class FRMDIGEDI : Inherits FRM__CHIL
             ScriviRigaInFile()
 
         Catch ex As Exception
-            Dim strMsgErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Exit Try
         End Try
     End Sub

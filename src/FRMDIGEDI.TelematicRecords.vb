@@ -186,7 +186,7 @@ Partial Public Class FRMDIGEDI
             ' partial record reaches the file.
             ScriviRigaInFile()
         Catch ex As Exception
-            Dim strerr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     ''' <summary>
@@ -204,7 +204,7 @@ Partial Public Class FRMDIGEDI
             strRiga += "A"
             ScriviRigaInFile()
         Catch ex As Exception
-            Dim strerr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub InviaEMail()
@@ -248,7 +248,6 @@ Partial Public Class FRMDIGEDI
         End Try
     End Sub
     Public Overridable Sub RecordZoom()
-        Dim oPatb As New CLE__PATB
         Try
             ' Nothing happens unless the grid has focus. The focused column then decides which
             ' file is picked.
@@ -293,7 +292,7 @@ Partial Public Class FRMDIGEDI
             End If
 
         Catch ex As Exception
-            Dim strerr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 

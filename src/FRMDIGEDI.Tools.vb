@@ -12,7 +12,6 @@ Partial Public Class FRMDIGEDI
         Dim nGetRows As Integer = 0
         Dim aRows() As DataRow
         Dim mRow As DataRow
-        Dim strIsErrMsg As String
         Try
             ' Every action first runs Salva and stops if it returns False, so it never works on
             ' data whose save failed.
@@ -40,7 +39,7 @@ Partial Public Class FRMDIGEDI
                 End If
             Next
         Catch ex As Exception
-            strIsErrMsg = NTSCStr(GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile))
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         Finally
             ' Finally restores the cursor on every exit, including early exits and exceptions.
             Me.Cursor = Cursors.Default
@@ -57,7 +56,6 @@ Partial Public Class FRMDIGEDI
         Dim aRows() As DataRow
         Dim mRow As DataRow
         Dim dtAnagra As New DataTable
-        Dim strIsErrMsg As String
         Try
             If Not Salva() Then Exit Sub
             ' An empty filter returns every row, so the registry refresh covers all declarations
@@ -113,7 +111,7 @@ Partial Public Class FRMDIGEDI
                 oApp.MsgBoxErr(oApp.Tr(Me, 129972761744885578, "Operazione di rilettura delle anagrafiche, eseguita solo parzialmente."))
             End If
         Catch ex As Exception
-            strIsErrMsg = NTSCStr(GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile))
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -129,7 +127,6 @@ Partial Public Class FRMDIGEDI
         Dim strErrCodese As String = ""
         Dim aRows() As DataRow
         Dim mRow As DataRow
-        Dim strIsErrMsg As String
         Try
             If Not Salva() Then Exit Sub
             If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 129972761644894929, "Aggiornare i 'Dati sulla dichiarazione corrente' in anagrafica, per le dichiarazioni di intento selezionate?")) = DialogResult.No Then
@@ -175,7 +172,7 @@ Partial Public Class FRMDIGEDI
             oMenu.SaveSettingBus("BSDIGEDI", "RECENT", ".", "Codese", oCleGedi.strCodese, " ", "NS.", "...", "...")
             oApp.MsgBoxInfo(oApp.Tr(Me, 129972761744892298, "Operazione completata con successo."))
         Catch ex As Exception
-            strIsErrMsg = NTSCStr(GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile))
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -188,7 +185,6 @@ Partial Public Class FRMDIGEDI
         Dim nGetRows As Integer = 0
         Dim aRows() As DataRow
         Dim mRow As DataRow
-        Dim strIsErrMsg As String
         Try
             If Not Salva() Then Exit Sub
             If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 129972761644892999, "Azzerare i 'Dati sulla dichiarazione corrente' in anagrafica, per le dichiarazioni di intento selezionate?")) = DialogResult.No Then
@@ -213,7 +209,7 @@ Partial Public Class FRMDIGEDI
             Me.Cursor = Cursors.Default
             oApp.MsgBoxInfo(oApp.Tr(Me, 129972761744896578, "Operazione completata con successo."))
         Catch ex As Exception
-            strIsErrMsg = NTSCStr(GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile))
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -223,7 +219,6 @@ Partial Public Class FRMDIGEDI
     ' ================
     Public Overridable Sub tlbMovimenti_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbMovimenti.ItemClick
         Dim oFrmModi As FRMDIMODI = Nothing
-        Dim strIsErrMsg As String
         Try
             If Not Salva() Then Exit Sub
             ' With no current row there is no declaration to show movements for.
@@ -239,7 +234,7 @@ Partial Public Class FRMDIGEDI
             oFrmModi.InitEntity(oCleGedi)
             oFrmModi.ShowDialog()
         Catch ex As Exception
-            strIsErrMsg = NTSCStr(GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile))
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         Finally
             ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here
             ' on every path, including errors.

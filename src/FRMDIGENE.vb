@@ -54,7 +54,7 @@ Public Class FRMDIGENE
             Me.edCodese.NTSSetParamTabe(oMenu, oApp.Tr(Me, 130130971821384909, "Cod. Esenzione IVA"), 110)
             Me.NTSScriptExec("InitControls", Me, Nothing)
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
         Me.InitControlsBeginEndInit(Me, True)
 
@@ -158,7 +158,7 @@ Public Class FRMDIGENE
             Me.GctlApplicaDefaultValue(False)
 
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", Me.oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", Me.oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -218,7 +218,7 @@ Public Class FRMDIGENE
             Me.Close()
 
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -514,7 +514,7 @@ Public Class FRMDIGENE
                 Me.lbXxCodlsel.Text = strDescri
             End If
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -531,7 +531,7 @@ Public Class FRMDIGENE
                 Me.lbXxConto.Text = strDescri
             End If
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -550,7 +550,7 @@ Public Class FRMDIGENE
                 Me.lbXxCodese.Text = strDescri
             End If
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -664,7 +664,7 @@ Public Class FRMDIGENE
             Return True
 
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
         Return False
@@ -694,7 +694,7 @@ Public Class FRMDIGENE
                 Me.edScaddic.Text = Me.edDatainval.Text
             End If
         Catch ex As Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
 

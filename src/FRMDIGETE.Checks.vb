@@ -7,7 +7,6 @@ Partial Public Class FRMDIGETE
   ' Checks what the telematic file needs before it is generated (the A and B records); the first
   ' missing or wrong field is reported, its tab shown and False returned.
   Public Overridable Function CheckSelection() As Boolean
-    Dim strErr As String
     Try
       If Not CampoOk(edB27, 0, LabelB27.Text, True, AddressOf IsPiva) Then Return False
       If Not CampoOk(edB2, 0, LabelB2.Text, True, AddressOf IsCf) Then Return False
@@ -46,7 +45,7 @@ Partial Public Class FRMDIGETE
       End If
       Return True
     Catch excp As Exception
-      strErr = GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
       Return False
     End Try
   End Function
@@ -92,7 +91,6 @@ Partial Public Class FRMDIGETE
   ' Upper-cases the field and, with fnCheck, checks it as edB27/edB2 do: a wrong value is
   ' reported and replaced by the previous one.
   Public Overridable Sub ValidaCampo(ByVal ed As NTSTextBoxStr, ByVal nTab As Integer, ByVal strCampo As String, ByVal fnCheck As Func(Of String, Boolean))
-    Dim strErr As String
     Try
       If bOnLoading Then Exit Sub
       ed.Text = ed.Text.ToUpper
@@ -105,7 +103,7 @@ Partial Public Class FRMDIGETE
       End If
       If tsDati.SelectedTabPageIndex = nTab Then ed.Focus()
     Catch excp As Exception
-      strErr = GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -155,32 +153,29 @@ Partial Public Class FRMDIGETE
   '*--------------------------------------------------------------------------------*
   ' With the annual VAT return filed, the operations that formed the plafond (B50-B53) are not given.
   Public Overridable Sub ckB49_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckB49.CheckedChanged
-    Dim strErr As String
     Try
       For Each ck As NTSCheckBox In New NTSCheckBox() {ckB50, ckB51, ckB52, ckB53}
         If ckB49.Checked Then ck.Checked = False
         ck.Enabled = Not ckB49.Checked
       Next
     Catch excp As Exception
-      strErr = GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
   ' The e-mail addresses are used only when the file is sent by e-mail.
   Public Overridable Sub ckInviaEmail_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckInviaEmail.CheckedChanged
-    Dim strErr As String
     Try
       For Each ctl As Control In New Control() {Label44, edEmail1, Label45, edEmail2}
         ctl.Enabled = ckInviaEmail.Checked
       Next
     Catch excp As Exception
-      strErr = GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
   ' The data of tab 2 (subject sending the declaration, when different) are used only when selected.
   Public Overridable Sub ckSelTab_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckSelTab.CheckedChanged
-    Dim strErr As String
     Try
       For Each ctl As Control In fmFrame4.Controls
         ctl.Enabled = ckSelTab.Checked
@@ -188,7 +183,7 @@ Partial Public Class FRMDIGETE
       opB47_0.Enabled = ckSelTab.Checked
       opB47_1.Enabled = ckSelTab.Checked
     Catch excp As Exception
-      strErr = GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 

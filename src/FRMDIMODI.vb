@@ -54,10 +54,8 @@ Partial Public Class FRMDIMODI
 
         InitControlsBeginEndInit(Me, False)
 
-        Dim oExc As Exception
         Dim dttTipoSog As New DataTable
         Dim dttTipoDich As New DataTable
-        Dim strInitControlsError As String
         Try
 
             ' Failures while setting toolbar images are ignored so the rest of the setup still
@@ -145,9 +143,8 @@ Partial Public Class FRMDIMODI
             NTSScriptExec("InitControls", Me, Nothing)
 
         Catch ex As Exception
-            oExc = ex
 
-            strInitControlsError = CLN__STD.GestError(oExc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
         ' This sits outside the Try, so the init bracket opened above is closed even after an
@@ -160,7 +157,6 @@ Partial Public Class FRMDIMODI
 #Region "InitControlsBindings"
     Public Overridable Sub FRMDIMODI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Dim strFRMDIMODI_Load As String
 
         Try
 
@@ -232,9 +228,8 @@ Partial Public Class FRMDIMODI
 
         Catch ex As Exception
 
-            Dim oExc As Exception = ex
 
-            strFRMDIMODI_Load = CLN__STD.GestError(oExc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -246,7 +241,6 @@ Partial Public Class FRMDIMODI
     Public Overridable Sub tlbApriMov_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbApriMov.ItemClick
 
         Dim strModeParams As String = ""
-        Dim strtlbApriMov_ItemClick As String, oExc As Exception
 
         Try
 
@@ -291,9 +285,8 @@ Partial Public Class FRMDIMODI
 
 
         Catch ex As Exception
-            oExc = ex
 
-            strtlbApriMov_ItemClick = CLN__STD.GestError(oExc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -303,7 +296,6 @@ Partial Public Class FRMDIMODI
     Public Overridable Sub tlbFlusso_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbFlusso.ItemClick
 
         Dim strModeParams As String = ""
-        Dim strtlbFlusso_ItemClick As String, oExc As Exception
 
         Try
 
@@ -354,9 +346,8 @@ Partial Public Class FRMDIMODI
 
 
         Catch ex As Exception
-            oExc = ex
 
-            strtlbFlusso_ItemClick = CLN__STD.GestError(oExc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             Me.Cursor = Cursors.Default
         End Try

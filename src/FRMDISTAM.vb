@@ -7,7 +7,6 @@ Public Class FRMDISTAM
     Public oCallParams As CLE__CLDP
 
     Public Overridable Sub InitControls()
-        Dim sMsgErr As String
 
         InitControlsBeginEndInit(Me, False)
         Try
@@ -25,7 +24,7 @@ Public Class FRMDISTAM
             NTSScriptExec("InitControls", Me, Nothing)
 
         Catch ex As Exception
-            sMsgErr = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
         InitControlsBeginEndInit(Me, True)
@@ -69,7 +68,6 @@ Public Class FRMDISTAM
     End Function
 
     Public Overridable Sub FRMDISTAM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim sMsgErr As String
 
         Try
             InitControls()
@@ -103,13 +101,12 @@ Public Class FRMDISTAM
             GctlApplicaDefaultValue(False)
 
         Catch ex As Exception
-            sMsgErr = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
 
     Public Overridable Sub cmdProcedi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdProcedi.Click
-        Dim sMsgErr As String
         Try
 
             ValidaLastControl()
@@ -137,7 +134,7 @@ Public Class FRMDISTAM
             Me.Close()
 
         Catch ex As Exception
-            sMsgErr = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
