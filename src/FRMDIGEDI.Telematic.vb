@@ -18,13 +18,13 @@ Partial Public Class FRMDIGEDI
 #Region " Generazione file telematico "
 
   Public Overridable Sub tlbGenerafile_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbGenerafile.ItemClick
-    Dim dtb2Riga As New DataTable
+    Dim dtbPlafond As New DataTable
     Dim cldp As New CLE__CLDP
     Dim nErrorVett As Integer = 0
     Dim frm As FRMDIGETE = Nothing
     Dim nIdTel As Integer = 0
     Dim dtbFileTel As New DataTable
-    Dim nLenRet As Integer
+    Dim nRiga As Integer
     Dim bErroriBloccanti As Boolean = False
     Try
       ' Pending edits must be saved first, because the selection is read from dsShared.
@@ -43,9 +43,9 @@ Partial Public Class FRMDIGEDI
           Exit Sub
         End If
       Next drDichint
-      oCleGedi.GetPlafond(dtb2Riga)
-      If dtb2Riga.Rows.Count > 0 Then
-        oCleGedi.strTipoPlafond = NTSCStr(dtb2Riga.Rows(0)("ai_gesplaf"))
+      oCleGedi.GetPlafond(dtbPlafond)
+      If dtbPlafond.Rows.Count > 0 Then
+        oCleGedi.strTipoPlafond = NTSCStr(dtbPlafond.Rows(0)("ai_gesplaf"))
         ' Plafond type "N" and a missing annual IVA row both block generation.
         If oCleGedi.strTipoPlafond = "N" Then
           oApp.MsgBoxErr(oApp.Tr(Me, 129972761644899200, "ATTENZIONE" & vbCrLf & "'Anno IVA' oppure 'Tipo Plafond' non impostato." & vbCrLf & "Impossibile procedere."))
@@ -149,9 +149,9 @@ Partial Public Class FRMDIGEDI
           System.IO.Directory.Delete(oCleGedi.strPathDic & "\ZIP_TEMPORANEA", True)
         End If
         System.IO.Directory.CreateDirectory(oCleGedi.strPathDic & "\ZIP_TEMPORANEA")
-        For nLenRet = 0 To dtbFileTel.Rows.Count - 1
-          oCleGedi.strOut = Path.GetFileName(NTSCStr(dtbFileTel.Rows(nLenRet)("NomeFile")))
-          FileCopy(NTSCStr(dtbFileTel.Rows(nLenRet)("NomeFile")), oCleGedi.strPathDic & "\ZIP_TEMPORANEA\" & oCleGedi.strOut)
+        For nRiga = 0 To dtbFileTel.Rows.Count - 1
+          oCleGedi.strOut = Path.GetFileName(NTSCStr(dtbFileTel.Rows(nRiga)("NomeFile")))
+          FileCopy(NTSCStr(dtbFileTel.Rows(nRiga)("NomeFile")), oCleGedi.strPathDic & "\ZIP_TEMPORANEA\" & oCleGedi.strOut)
         Next
         Dim objZIP As New CLE__ZIP
         objZIP.Zip(oCleGedi.strPathDic & "\" & strNomFileZip, oCleGedi.strPathDic & "\ZIP_TEMPORANEA")
@@ -203,8 +203,8 @@ Partial Public Class FRMDIGEDI
           ' id or file that was not stored. The telematic file and PDFs already written stay on
           ' disk.
           drDichint.RejectChanges()
-          oApp.MsgBoxErr(oApp.Tr(Me, 129972761644896599, "ATTENZIONE" & vbCrLf & "Dichiarazione nÂ° " & NTSCInt(drDichint("di_numero")) & "," & vbCrLf & _
-                            "non Ã¨ stato possibile aggiornare" & vbCrLf & _
+          oApp.MsgBoxErr(oApp.Tr(Me, 129972761644896599, "ATTENZIONE" & vbCrLf & "Dichiarazione n° " & NTSCInt(drDichint("di_numero")) & "," & vbCrLf & _
+                            "non è stato possibile aggiornare" & vbCrLf & _
                             "lo STATUS DI INVIO TELEMATICO al valore: 'generato'," & vbCrLf & _
                             "l'ID. INVIO INTERNO al valore: " & nIdTel & "," & vbCrLf & _
                             "il FILE RICEVUTA TELEMATICO al valore: " & oCleGedi.strPathDic & "\Dichiarazione_" & _
@@ -240,7 +240,7 @@ Partial Public Class FRMDIGEDI
       End If
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
       Me.Cursor = Cursors.Default
       If Not frm Is Nothing Then frm.Dispose()
@@ -257,7 +257,7 @@ Partial Public Class FRMDIGEDI
     Dim nErrorVett As Integer = 0
     Dim frm As FRMDIASRI = Nothing
     Dim nProtOld As Integer = 0
-    Dim sNapeFileSplit As String = ""
+    Dim sNamePathFileSplit As String = ""
     Dim bSplit As Boolean = False
     Try
       If Not Salva() Then Exit Sub
@@ -324,10 +324,10 @@ Partial Public Class FRMDIGEDI
           If Not bSplit Then
             drDichint("di_rictel") = oCleGedi.strAsriFileric
           Else
-            If Not oCleGedi.SpezzaPdf(drDichint, sNapeFileSplit) Then
+            If Not oCleGedi.SpezzaPdf(drDichint, sNamePathFileSplit) Then
               drDichint("di_rictel") = ""
             Else
-              drDichint("di_rictel") = sNapeFileSplit
+              drDichint("di_rictel") = sNamePathFileSplit
             End If
           End If
         Else
@@ -358,7 +358,7 @@ Partial Public Class FRMDIGEDI
       End If
 
     Catch ex As Exception
-      Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
       If Not frm Is Nothing Then frm.Dispose()
       frm = Nothing

@@ -8,8 +8,6 @@ Imports SytaVan.CLE__CLDP
 Imports SytaVan.CLN__CNTX
 Imports SytaVan.CLNfrmDSLIS
 Imports System.IO
-Imports System.Biff8.Document
-Imports System.Biff8.Record
 Imports System.Data.SqlClient
 Imports BNDIGEDI
 

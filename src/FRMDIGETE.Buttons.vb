@@ -19,7 +19,7 @@ Partial Public Class FRMDIGETE
             ' When the check fails, the dialog stays open with no confirmation prompt.
             If CheckSelection() = False Then Exit Sub
 
-            'SE NON  PREVISTO L'INVIO MAIL
+            'SE NON È PREVISTO L'INVIO MAIL
             If ckInviaEmail.Checked = False Then
                 ris = oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 129355247849316139, "Si conferma la generazione del file telematico?"))
                 'SE E' PREVISTO L'INVIO MAIL
@@ -208,7 +208,7 @@ Partial Public Class FRMDIGETE
 
         Catch ex As Exception
             ' Close is not reached, so the dialog stays open after an error.
-            Dim strErrore As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -218,7 +218,7 @@ Partial Public Class FRMDIGETE
             bGeteAnnullato = True
             Me.Close()
         Catch ex As Exception
-            Dim strErrore As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -230,7 +230,7 @@ Partial Public Class FRMDIGETE
                 edPath.Text = FolderBrowserDialog1.SelectedPath
             End If
         Catch ex As Exception
-            Dim strErrore As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -261,7 +261,7 @@ Partial Public Class FRMDIGETE
             cbB42.DisplayMember = "val"
 
         Catch ex As Exception
-            Dim strErrore As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub

@@ -12,7 +12,6 @@ Partial Public Class FRMDIGETE
     '******************************************************************************
 
     Public Overridable Sub InitControls()
-        Dim strErr As String
 
         Try
 
@@ -80,7 +79,7 @@ Partial Public Class FRMDIGETE
             NTSScriptExec("InitControls", Me, Nothing)
 
         Catch excp As Exception
-            strErr = GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
@@ -105,15 +104,14 @@ Partial Public Class FRMDIGETE
 
     Public Overridable Sub FRMDIGETE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim strErr As String
-        Dim dtsLeggiDatiDitta As New DataTable
-        Dim drwRigaMenu As DataRow
+        Dim dttDitta As New DataTable
+        Dim drwDitta As DataRow
 
         Dim strSesso As String
         Dim strB47 As String
         Dim strB59 As String
-        Dim strB50 As String
-        Dim strInviaEmail As Boolean
+        Dim strB49 As String
+        Dim bInviaEmail As Boolean
         Try
             ' Set True for the whole load so the Validated handlers neither uppercase nor check
             ' values being filled in by code; the Finally block clears it even when loading fails
@@ -133,30 +131,30 @@ Partial Public Class FRMDIGETE
             edB56.Text = ""
 
             'Legge i dati dell'azienda in uso
-            If oMenu.ValCodiceDb(DittaCorrente, DittaCorrente, "TABANAZ", "S", "", dtsLeggiDatiDitta, "", "", "") Then
+            If oMenu.ValCodiceDb(DittaCorrente, DittaCorrente, "TABANAZ", "S", "", dttDitta, "", "", "") Then
 
                 ' ValCodiceDb returned True, so at least one row is taken to be present.
-                drwRigaMenu = dtsLeggiDatiDitta.Rows(0)
+                drwDitta = dttDitta.Rows(0)
 
-                edB27.Text = NTSCStr(drwRigaMenu.Item("tb_azpiva"))
-                edB2.Text = NTSCStr(drwRigaMenu.Item("tb_azcodf"))
-                edB29.Text = NTSCStr(drwRigaMenu.Item("tb_aztelef"))
-                edB31.Text = NTSCStr(drwRigaMenu.Item("tb_azemail"))
+                edB27.Text = NTSCStr(drwDitta.Item("tb_azpiva"))
+                edB2.Text = NTSCStr(drwDitta.Item("tb_azcodf"))
+                edB29.Text = NTSCStr(drwDitta.Item("tb_aztelef"))
+                edB31.Text = NTSCStr(drwDitta.Item("tb_azemail"))
 
                 ' "F" marks a natural person. The company name field is then disabled, and
                 ' otherwise the personal fields are, so only one of the two groups is ever
                 ' editable.
-                If NTSCStr(drwRigaMenu.Item("tb_azpersfg")) = "F" Then
+                If NTSCStr(drwDitta.Item("tb_azpersfg")) = "F" Then
                     bPersonaFisica = True
 
                     LabelPersonaNonFisica.Enabled = False
                     LabelB38.Enabled = False
                     edB38.Enabled = False
 
-                    edB32.Text = NTSCStr(drwRigaMenu.Item("tb_azcognome"))
-                    edB33.Text = NTSCStr(drwRigaMenu.Item("tb_aznome"))
+                    edB32.Text = NTSCStr(drwDitta.Item("tb_azcognome"))
+                    edB33.Text = NTSCStr(drwDitta.Item("tb_aznome"))
 
-                    strSesso = NTSCStr(drwRigaMenu.Item("tb_sesso"))
+                    strSesso = NTSCStr(drwDitta.Item("tb_sesso"))
 
                     ' Any value other than "M" or "F" leaves both options unchecked.
                     If strSesso = "M" Then
@@ -165,9 +163,9 @@ Partial Public Class FRMDIGETE
                         opB34_1.Checked = True
                     End If
 
-                    edB35.Text = NTSCStr(drwRigaMenu.Item("tb_datnasc"))
-                    edB36.Text = NTSCStr(drwRigaMenu.Item("tb_locnasc"))
-                    edB37.Text = NTSCStr(drwRigaMenu.Item("tb_pronasc"))
+                    edB35.Text = NTSCStr(drwDitta.Item("tb_datnasc"))
+                    edB36.Text = NTSCStr(drwDitta.Item("tb_locnasc"))
+                    edB37.Text = NTSCStr(drwDitta.Item("tb_pronasc"))
                 Else
                     bPersonaFisica = False
 
@@ -189,10 +187,10 @@ Partial Public Class FRMDIGETE
                     opB34_0.Enabled = False
                     opB34_1.Enabled = False
 
-                    edB38.Text = NTSCStr(drwRigaMenu.Item("tb_azrags1"))
+                    edB38.Text = NTSCStr(drwDitta.Item("tb_azrags1"))
                 End If
 
-                drwRigaMenu = Nothing
+                drwDitta = Nothing
 
             End If
 
@@ -253,11 +251,10 @@ Partial Public Class FRMDIGETE
                 ckB59.Checked = True
             End If
 
-            ' The "ckB49" setting drives ckB49.
-            strB50 = oMenu.GetSettingBus("BSDIGEDI", "RECENT", ".", "ckB49", "0", " ", "0")
-            If strB50 = "0" Then
+            strB49 = oMenu.GetSettingBus("BSDIGEDI", "RECENT", ".", "ckB49", "0", " ", "0")
+            If strB49 = "0" Then
                 ckB49.Checked = False
-            ElseIf strB50 = "1" Then
+            ElseIf strB49 = "1" Then
                 ckB49.Checked = True
             End If
             ' Called directly because assigning Checked the value it already holds raises no
@@ -273,12 +270,12 @@ Partial Public Class FRMDIGETE
             ' stored value that cannot be read as a number or as True/False throws, and the Catch
             ' then skips every step after this one.
             ckZipFile.Checked = oMenu.GetSettingBus("BSDIGEDI", "RECENT", ".", "ZipFile", "0", " ", "0")
-            strInviaEmail = oMenu.GetSettingBus("BSDIGEDI", "RECENT", ".", "InviaEMail", "0", " ", "0")
+            bInviaEmail = oMenu.GetSettingBus("BSDIGEDI", "RECENT", ".", "InviaEMail", "0", " ", "0")
             ' Trimmed so that stored padding does not end up in the address fields.
             edEmail1.Text = oMenu.GetSettingBus("BSDIGEDI", "RECENT", ".", "EMail1", "", " ", "").Trim
             edEmail2.Text = oMenu.GetSettingBus("BSDIGEDI", "RECENT", ".", "EMail2", "", " ", "").Trim
             ' Set only after both addresses are loaded.
-            ckInviaEmail.Checked = strInviaEmail
+            ckInviaEmail.Checked = bInviaEmail
 
             ckStampaModello.Checked = oMenu.GetSettingBus("BSDIGEDI", "RECENT", ".", "StampaModello", "0", " ", "0")
 
@@ -286,7 +283,7 @@ Partial Public Class FRMDIGETE
             GctlSetRoules()
 
         Catch excp As Exception
-            strErr = GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         Finally
             bOnLoading = False
@@ -295,8 +292,7 @@ Partial Public Class FRMDIGETE
     End Sub
 
 
-    Public Overridable Sub FRMEFDATI_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        Dim strErr As String
+    Public Overridable Sub FRMDIGETE_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         Try
 
@@ -309,14 +305,13 @@ Partial Public Class FRMDIGETE
             End Select
 
         Catch excp As Exception
-            strErr = GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
 
     '*--------------------------------------------------------------------------------*
     Public Overridable Sub edB27_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edB27.Validated
-        Dim strErr As String
 
         Try
             If bOnLoading = False Then
@@ -345,13 +340,12 @@ Partial Public Class FRMDIGETE
                 End If
             End If
         Catch excp As Exception
-            strErr = GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
     '*--------------------------------------------------------------------------------*
     Public Overridable Sub edB2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edB2.Validated
-        Dim strErr As String
 
         Try
             If bOnLoading = False Then
@@ -373,7 +367,7 @@ Partial Public Class FRMDIGETE
                 End If
             End If
         Catch excp As Exception
-            strErr = GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            GestError(excp, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
