@@ -182,8 +182,8 @@ Partial Public Class CLEDIGEDI
       End If
       Using msg As New MailMessage(strSmtpMittente.Trim, strDatiEmail1.Trim, strOggetto, strTesto)
         If NTSCStr(strDatiEmail2).Trim <> "" AndAlso strDatiEmail2.Trim.ToLower <> strDatiEmail1.Trim.ToLower Then msg.CC.Add(strDatiEmail2.Trim)
-        For Each strAll As String In (NTSCStr(strFile) & ";" & NTSCStr(strNamePathFilePDF)).Split(";"c)
-          If strAll.Trim <> "" Then msg.Attachments.Add(New Attachment(Percorso(strAll.Trim)))
+        For Each strAllegato As String In (strFile & ";" & strNamePathFilePDF).Split(";"c)
+          If strAllegato.Trim <> "" Then msg.Attachments.Add(New Attachment(Percorso(strAllegato.Trim)))
         Next
         Using smtp As New SmtpClient(strSmtpServer.Trim, If(nSmtpPort > 0, nSmtpPort, 25))
           smtp.Send(msg)

@@ -21,7 +21,7 @@ Partial Public Class FRMDIGEDI
         ' This local hides the form field of the same name, so the print parameters never reach
         ' Me.oCallParams.
         Dim oCallParams As CLE__CLDP = Nothing
-        Dim lWhere As String
+        Dim strWhere As String
         Dim strSort As String
         Dim strFile As String = ""
         Dim strField As String = ""
@@ -160,11 +160,11 @@ Partial Public Class FRMDIGEDI
             End If
 
 
-            lWhere = "{ttdichint.instid} = " & Me.oCleGedi.lInstidTTDichint
+            strWhere = "{ttdichint.instid} = " & Me.oCleGedi.lInstidTTDichint
 
             ' The |conto| token is left unresolved here. strSQLIni returns one row per distinct
             ' di_conto under the alias conto.
-            lWhere = lWhere & " AND {ttdichint.di_conto} = |conto|"
+            strWhere = strWhere & " AND {ttdichint.di_conto} = |conto|"
 
             strSQLIni = " SELECT di_conto as conto, 0 as agente" & _
                         " FROM ttdichint" & _
@@ -177,7 +177,7 @@ Partial Public Class FRMDIGEDI
             oCallParams.strPar1 = "BSDIGEDI"
             ' Chr(167) joins the record filter and the SQL in a single parameter, so neither part
             ' may contain that character.
-            oCallParams.ctlPar4 = lWhere & Chr(167) & _
+            oCallParams.ctlPar4 = strWhere & Chr(167) & _
                                   strSQLIni
             oCallParams.strParam = Me.oApp.Tr(Me, 129121856052734375, "Stampa dichiarazioni d'intento")
 
@@ -489,31 +489,31 @@ uscita_senza_msg:
     Public Overridable Function Genera() As Boolean
         Dim oCallParamsDichInt As New CLE__CLDP
 
-        Dim DichInt As FRMDIGENE = Nothing
-        Dim dsDichOld() As DataRow
-        Dim dsDichNew As DataRow
+        Dim GeneForm As FRMDIGENE = Nothing
+        Dim drDichOld() As DataRow
+        Dim drDichNew As DataRow
         Dim nConta As Integer
         Dim nDichOld As Integer = 0
 
 
         Try
 
-            DichInt = Me.NTSNewFormModal("FRMDIGENE")
+            GeneForm = Me.NTSNewFormModal("FRMDIGENE")
 
-            DichInt.Init(oMenu, oCallParamsDichInt, Me.DittaCorrente, Nothing)
+            GeneForm.Init(oMenu, oCallParamsDichInt, Me.DittaCorrente, Nothing)
 
-            DichInt.InitEntity(Me.oCleGedi)
+            GeneForm.InitEntity(Me.oCleGedi)
 
-            DichInt.ShowDialog()
+            GeneForm.ShowDialog()
 
-            If DichInt.bGeneAnnullato = True Then
+            If GeneForm.bGeneAnnullato = True Then
                 Genera = False
                 GoTo uscita_senza_msg
             End If
 
             ' The current rows are kept before reloading so their selection flags can be carried
             ' over.
-            dsDichOld = Me.dsDich.Tables("DICHINT").Select("", "")
+            drDichOld = Me.dsDich.Tables("DICHINT").Select("", "")
 
             If Not Me.oCleGedi.Apri(Me.dsDich) Then
                 Me.Close()
@@ -529,22 +529,22 @@ uscita_senza_msg:
 
             Me.dsDich.AcceptChanges()
 
-            For Each dsDichNew In Me.dsDich.Tables("DICHINT").Rows
+            For Each drDichNew In Me.dsDich.Tables("DICHINT").Rows
                 ' Rows with no matching di_numero in the old set start selected. For example, old
                 ' 1=S and 2=N, reloaded as 1, 2, 3, give S, N, S. Matching is by number only, with
                 ' no account.
-                dsDichNew.Item("xx_seleziona") = "S"
+                drDichNew.Item("xx_seleziona") = "S"
 
-                For nConta = 0 To dsDichOld.Length - 1
-                    If NTSCInt(dsDichNew.Item("di_numero")) = NTSCInt(dsDichOld(nConta).Item("di_numero")) Then
-                        dsDichNew.Item("xx_seleziona") = dsDichOld(nConta).Item("xx_seleziona")
+                For nConta = 0 To drDichOld.Length - 1
+                    If NTSCInt(drDichNew.Item("di_numero")) = NTSCInt(drDichOld(nConta).Item("di_numero")) Then
+                        drDichNew.Item("xx_seleziona") = drDichOld(nConta).Item("xx_seleziona")
                         Exit For
                     End If
                 Next
 
                 ' The flag write is accepted so the row stays Unchanged like the rest of the
                 ' loaded data.
-                dsDichNew.AcceptChanges()
+                drDichNew.AcceptChanges()
 
             Next
 
@@ -563,10 +563,10 @@ uscita_senza_msg:
             GestError(ex, Me, "", Me.oApp.InfoError, Me.oApp.ErrorLogFile, True)
         Finally
 
-            If Not DichInt Is Nothing Then
-                DichInt.Dispose()
+            If Not GeneForm Is Nothing Then
+                GeneForm.Dispose()
             End If
-            DichInt = Nothing
+            GeneForm = Nothing
 
         End Try
 

@@ -9,7 +9,7 @@ Partial Public Class FRMDIGEDI
     ' Cancella le dichiarazioni di intento selezionate.
     ' =================================================
     Public Overridable Sub tlbCancellaTutto_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbCancellaTutto.ItemClick
-        Dim nGetRows As Integer = 0
+        Dim nErr As Integer = 0
         Dim aRows() As DataRow
         Dim mRow As DataRow
         Try
@@ -32,7 +32,7 @@ Partial Public Class FRMDIGEDI
                     ' the deletions already saved in place. A declaration that fails
                     ' TestPreCancella is skipped with a message, and the loop goes on with the
                     ' others.
-                    mRow.Delete() : oCleGedi.Salva(True, nGetRows)
+                    mRow.Delete() : oCleGedi.Salva(True, nErr)
                 Else
                     oApp.MsgBoxInfo(oApp.Tr(Me, 129972761644892700, "Impossibile cancellare la dichiarazione numero: " & NTSCInt(mRow("di_numero")) & ", in quando movimentata." & vbCrLf & _
                                                                     "Per procedere alla sua cancellazione, prima occorre rimuovere i suoi riferimenti."))
@@ -52,7 +52,7 @@ Partial Public Class FRMDIGEDI
         Dim bIsDone As Boolean
         Dim bIsNoupd As Boolean
         Dim bIsErr As Boolean
-        Dim nGetRows As Integer = 0
+        Dim nErr As Integer = 0
         Dim aRows() As DataRow
         Dim mRow As DataRow
         Dim dtAnagra As New DataTable
@@ -86,7 +86,7 @@ Partial Public Class FRMDIGEDI
                     ' Salva is called for every row, so the row holds only the registry values
                     ' just written. RejectChanges then restores the row to its last accepted
                     ' values.
-                    If Not oCleGedi.Salva(False, nGetRows) Then
+                    If Not oCleGedi.Salva(False, nErr) Then
                         mRow.RejectChanges()
                         oApp.MsgBoxErr(oApp.Tr(Me, 129972761644898599, "ATTENZIONE" & vbCrLf & _
                                                                         "Dichiarazione n° " & NTSCInt(mRow("di_numero")) & "," & vbCrLf & _
@@ -121,7 +121,7 @@ Partial Public Class FRMDIGEDI
     ' ========================================================================================================
     Public Overridable Sub tlbAggiornadati_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbAggiornadati.ItemClick
         Dim bIsEsep As Boolean
-        Dim nGetRows As Integer = 0
+        Dim nErr As Integer = 0
         Dim strNewEsep As String = ""
         Dim nCodese As Integer = 0
         Dim strErrCodese As String = ""
@@ -163,7 +163,7 @@ Partial Public Class FRMDIGEDI
             End While
             Me.Cursor = Cursors.WaitCursor
             For Each mRow In aRows
-                oCleGedi.AggiornaDati(NTSCStr(mRow("di_tipo")), NTSCInt(mRow("di_anno")), NTSCInt(mRow("di_numero")), nGetRows, NTSCStr(mRow("di_clinum")), NTSCStr(mRow("di_clidata")), _
+                oCleGedi.AggiornaDati(NTSCStr(mRow("di_tipo")), NTSCInt(mRow("di_anno")), NTSCInt(mRow("di_numero")), nErr, NTSCStr(mRow("di_clinum")), NTSCStr(mRow("di_clidata")), _
                                       NTSCDate(mRow("di_datascad")), NTSCDate(mRow("di_dataemis")), bIsEsep, nCodese, NTSCInt(mRow("di_conto")), True, NTSCDec(mRow("di_impmaxplaf")))
             Next
             Me.Cursor = Cursors.Default
@@ -182,7 +182,7 @@ Partial Public Class FRMDIGEDI
     ' =====================================================================================================
     Public Overridable Sub tlbAzzeradati_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbAzzeradati.ItemClick
         Dim bIsEsReset As Boolean
-        Dim nGetRows As Integer = 0
+        Dim nErr As Integer = 0
         Dim aRows() As DataRow
         Dim mRow As DataRow
         Try
@@ -204,7 +204,7 @@ Partial Public Class FRMDIGEDI
             End If
             Me.Cursor = Cursors.WaitCursor
             For Each mRow In aRows
-                oCleGedi.AzzeraDati(NTSCStr(mRow("di_tipo")), NTSCInt(mRow("di_anno")), NTSCInt(mRow("di_numero")), nGetRows, bIsEsReset)
+                oCleGedi.AzzeraDati(NTSCStr(mRow("di_tipo")), NTSCInt(mRow("di_anno")), NTSCInt(mRow("di_numero")), nErr, bIsEsReset)
             Next
             Me.Cursor = Cursors.Default
             oApp.MsgBoxInfo(oApp.Tr(Me, 129972761744896578, "Operazione completata con successo."))

@@ -106,7 +106,7 @@ Public Class FRMDIGENE
     ''' even if no change event fires.
     ''' </summary>
     Public Overridable Sub FRMDIGENE_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim cmdOpzione As String
+        Dim strOrdine As String
 
         Try
             InitControls()
@@ -139,9 +139,9 @@ Public Class FRMDIGENE
             ' "-1" means order by code and "0" order by description, matching what cmdProcedi
             ' saves. Any other stored value leaves the designer default, which has opCodice
             ' checked.
-            cmdOpzione = oMenu.GetSettingBus("BSDIGEDI", "RECENT", ".", "opCodice", "-1", " ", "-1")
-            If (cmdOpzione = "-1") Then Me.opCodice.Checked = True
-            If (cmdOpzione = "0") Then Me.opDescrizione.Checked = True
+            strOrdine = oMenu.GetSettingBus("BSDIGEDI", "RECENT", ".", "opCodice", "-1", " ", "-1")
+            If (strOrdine = "-1") Then Me.opCodice.Checked = True
+            If (strOrdine = "0") Then Me.opDescrizione.Checked = True
 
             Me.edConto.Text = "0"
             Me.edDescr.Text = ""
@@ -172,7 +172,6 @@ Public Class FRMDIGENE
     Public Overridable Sub cmdProcedi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProcedi.Click
 
         Dim bPeriodica As Boolean
-        Dim dssaverecent As DataSet = Nothing
 
         Try
             ' Reset on every run. The warning about discarded subjects is shown only if this is
@@ -183,7 +182,7 @@ Public Class FRMDIGENE
             If (Me.CheckSelection()) = False Then Return
 
             'Salvataggio parametri di default
-            oCleGedi.strCodese = CStr(Me.edCodese.Text)
+            oCleGedi.strCodese = Me.edCodese.Text
             oMenu.SaveSettingBus("BSDIGEDI", "RECENT", ".", "Codese", Me.edCodese.Text, " ", "NS.", "SSS", "...")
             oCleGedi.strGeneOrdine = CStr(IIf(Me.opCodice.Checked = True, "-1", "0"))
             oMenu.SaveSettingBus("BSDIGEDI", "RECENT", ".", "opCodice", CStr(IIf(Me.opCodice.Checked = True, "-1", "0")), " ", "NS.", "SSS", "...")

@@ -263,8 +263,8 @@ Partial Public Class FRMDIMODI
                     Exit Sub
                 End If
 
-                Dim xx_tipork As String = CLN__STD.NTSCStr(grvTest.NTSGetCurrentDataRow("tm_tipork"))
-                Select Case xx_tipork
+                Dim strTipork As String = CLN__STD.NTSCStr(grvTest.NTSGetCurrentDataRow("tm_tipork"))
+                Select Case strTipork
                     ' These document types open in BSVEFDIN, all others in BSVEBOLL; the mode
                     ' string is built the same way in both branches.
                     Case "K", "P", "D", "(", "£"
@@ -307,15 +307,15 @@ Partial Public Class FRMDIMODI
 
                 Me.Cursor = Cursors.WaitCursor
                 ' The IVA slot is always 1, sent as "0001".
-                Dim mIntIva As Integer = 1
+                Dim nIva As Integer = 1
                 ' The flow string is positional; the fixed zero and blank fields keep later values
                 ' in their slots, so no field may be dropped or reordered.
                 strModeParams = "APRI; ;0000; ;000000000;000000000;" & _
                    CLN__STD.NTSCDate(grvPrin.NTSGetCurrentDataRow("pn_datreg")).ToShortDateString.PadLeft(10) & ";" & _
                     CLN__STD.NTSCInt(grvPrin.NTSGetCurrentDataRow("pn_numreg")).ToString.PadLeft(9, "0") & ";" & _
-                       mIntIva.ToString.PadLeft(4, "0") & ";" & _
+                       nIva.ToString.PadLeft(4, "0") & ";" & _
                        CLN__STD.NTSCInt(grvPrin.NTSGetCurrentDataRow("pn_annpar")).ToString.PadLeft(4, "0") & ";" & _
-                       CLN__STD.NTSCStr(grvPrin.NTSGetCurrentDataRow("pn_alfpar")).ToString & ";" & _
+                       CLN__STD.NTSCStr(grvPrin.NTSGetCurrentDataRow("pn_alfpar")) & ";" & _
                        CLN__STD.NTSCInt(grvPrin.NTSGetCurrentDataRow("pn_numpar")).ToString.PadLeft(9, "0") & _
                        ";0000;5"
 
@@ -335,7 +335,7 @@ Partial Public Class FRMDIMODI
                 grvTest.NTSGetCurrentDataRow("tm_tipork").ToString & ";" & _
                 grvTest.NTSGetCurrentDataRow("tm_anno").ToString & ";" & _
                 grvTest.NTSGetCurrentDataRow("tm_serie").ToString & ";" & _
-                Microsoft.VisualBasic.Right(CLN__STD.NTSCInt(grvTest.NTSGetCurrentDataRow("tm_numdoc").ToString).ToString.PadLeft(9, "0"), 9) & ";" & _
+                Microsoft.VisualBasic.Right(CLN__STD.NTSCInt(grvTest.NTSGetCurrentDataRow("tm_numdoc")).ToString.PadLeft(9, "0"), 9) & ";" & _
                 Microsoft.VisualBasic.Right(CLN__STD.NTSCInt(grvTest.NTSGetCurrentDataRow("tm_conto")).ToString.PadLeft(9, "0"), 9) & ";" & _
                 Microsoft.VisualBasic.Right("          " & CLN__STD.NTSCDate(grvTest.NTSGetCurrentDataRow("tm_datdoc")).ToString("dd/MM/yyyy"), 10) & _
                 ";000000000;0000;0000; ;000000000;0000;1"

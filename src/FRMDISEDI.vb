@@ -8,18 +8,18 @@ Public Class FRMDISEDI
     Public bSediAnnullato As Boolean
 
     Public Overridable Sub InitControls()
-        Dim T1 As System.Data.DataTable = New System.Data.DataTable
+        Dim dttStato As System.Data.DataTable = New System.Data.DataTable
 
         InitControlsBeginEndInit(Me, False)
         Try
-            T1.Columns.Add("cod", GetType(System.String))
-            T1.Columns.Add("val", GetType(System.String))
-            T1.Rows.Add(New Object() {"N", "non generato"})
-            T1.Rows.Add(New Object() {"I", "generato"})
-            T1.Rows.Add(New Object() {"R", "assegnato ricevuta"})
-            T1.Rows.Add(New Object() {"T", "tutti"})
-            T1.AcceptChanges()
-            cbStato.DataSource = T1
+            dttStato.Columns.Add("cod", GetType(System.String))
+            dttStato.Columns.Add("val", GetType(System.String))
+            dttStato.Rows.Add(New Object() {"N", "non generato"})
+            dttStato.Rows.Add(New Object() {"I", "generato"})
+            dttStato.Rows.Add(New Object() {"R", "assegnato ricevuta"})
+            dttStato.Rows.Add(New Object() {"T", "tutti"})
+            dttStato.AcceptChanges()
+            cbStato.DataSource = dttStato
             cbStato.ValueMember = "cod"
             cbStato.DisplayMember = "val"
 
@@ -73,13 +73,12 @@ Public Class FRMDISEDI
     End Function
 
     Public Overridable Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
-        Dim ds As DataSet = Nothing
 
         Try
             ValidaLastControl()
 
-            oCleGedi.bSediCliente = IIf(opCliente.Checked, True, False)
-            oCleGedi.bSediFornitore = IIf(opFornitore.Checked, True, False)
+            oCleGedi.bSediCliente = opCliente.Checked
+            oCleGedi.bSediFornitore = opFornitore.Checked
             oCleGedi.nSediAnno = NTSCInt(edAnno.Text)
             ' Maps "T" to both, "N" to non-supplementary, and any other case (opInt) to "S".
             oCleGedi.strSediIntegr = NTSCStr(IIf(opTutte.Checked, "T", IIf(opNoint.Checked, "N", "S")))

@@ -275,7 +275,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Private Function RowObject(ByVal h As Integer) As Object
       If h < 0 OrElse Bs Is Nothing OrElse h >= Bs.Count Then Return Nothing
-      Return If(CObj(GetDataRow(h)), Bs(h))
+      Return If(GetDataRow(h), Bs(h))
     End Function
 
     ''' <summary>Combo cells show the display member of their value.</summary>

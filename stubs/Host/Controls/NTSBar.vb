@@ -32,8 +32,8 @@ Public Class NTSBarButtonItem
     End Get
     Set(ByVal value As String)
       m_GlyphPath = value
-      Dim i As Image = NTSGlyph.Load(value)
-      If i IsNot Nothing Then Glyph = i
+      Dim img As Image = NTSGlyph.Load(value)
+      If img IsNot Nothing Then Glyph = img
     End Set
   End Property
 End Class
@@ -53,8 +53,8 @@ Public Class NTSBarSubItem
     End Get
     Set(ByVal value As String)
       m_GlyphPath = value
-      Dim i As Image = NTSGlyph.Load(value)
-      If i IsNot Nothing Then Glyph = i
+      Dim img As Image = NTSGlyph.Load(value)
+      If img IsNot Nothing Then Glyph = img
     End Set
   End Property
 End Class

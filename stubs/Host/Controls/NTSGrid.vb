@@ -94,7 +94,7 @@ Public Class NTSGridView
   End Sub
 
   Private Function Ask(ByVal strMsg As String) As DialogResult
-    If m_Menu IsNot Nothing AndAlso CObj(m_Menu).App IsNot Nothing Then Return CObj(m_Menu).App.MsgBoxInfoYesNo_DefYes(strMsg)
+    If m_Menu IsNot Nothing AndAlso m_Menu.App IsNot Nothing Then Return m_Menu.App.MsgBoxInfoYesNo_DefYes(strMsg)
     Return MessageBox.Show(strMsg, m_Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
   End Function
 End Class
