@@ -1,4 +1,4 @@
-' Jobs on stored declarations from FRMDIGEDI as Host.exe opens it: call parameters, edit and save, Ripristina,
+' Work on stored declarations from FRMDIGEDI as Host.exe opens it: call parameters, edit and save, Ripristina,
 ' Cancella, Chiudi, selection, Cancella tutto, File, F5, focused row and Esci.
 Public Class EditTests
   Implements IDisposable

@@ -1,4 +1,4 @@
-' "Genera file telematico" through FRMDIGEDI as Host.exe opens it, and the checks the job rests on.
+' "Genera file telematico" through FRMDIGEDI as Host.exe opens it, and the checks that generation rests on.
 Imports System.IO
 
 Public Class TelematicTests
