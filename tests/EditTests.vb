@@ -57,10 +57,6 @@ Public Class EditTests
     Application.DoEvents()
   End Sub
 
-  Private Function Stored(ByVal strCol As String, ByVal nNumero As Integer) As Object
-    Return Scalar("SELECT " & strCol & " FROM dichint WHERE di_tipo = 'F' AND di_anno = @p0 AND di_numero = @p1", Anno, nNumero)
-  End Function
-
   Private Function Numbers() As String
     Return String.Join(",", Db().GetTable("SELECT di_numero FROM dichint ORDER BY di_numero").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
   End Function

@@ -47,10 +47,6 @@ Public Class ReceiptPrintTests
                  "26010100000000000" & strLast6, If(strFiledic, Pdf("dic" & nNumero & ".pdf", 595)), strRictel, nNumero)
   End Sub
 
-  Private Function Col(ByVal nNumero As Integer, ByVal strCol As String) As Object
-    Return Scalar("SELECT " & strCol & " FROM dichint WHERE di_tipo = 'F' AND di_numero = @p0", nNumero)
-  End Function
-
   ' Opens the customers or suppliers and ticks the rows given.
   Private Sub ApriSel(ByVal strTipo As String, ByVal ParamArray aRighe() As Integer)
     Apre()
@@ -114,9 +110,9 @@ Public Class ReceiptPrintTests
     Ricevuta(strRic, False, True)
     Assert.True(oApp.Said("eseguita con successo"), String.Join("|", oApp.Messages))
     For Each c In {New With {.n = 1, .last = "000002", .w = 400}, New With {.n = 2, .last = "000001", .w = 300}}
-      Assert.Equal("R", Col(c.n, "di_statustel"))
-      Assert.Equal(Prot & c.last, Col(c.n, "di_prottel"))
-      Dim strFile As String = CStr(Col(c.n, "di_rictel"))
+      Assert.Equal("R", Stored("di_statustel", c.n))
+      Assert.Equal(Prot & c.last, Stored("di_prottel", c.n))
+      Dim strFile As String = CStr(Stored("di_rictel", c.n))
       Assert.Contains("Ricevuta_PROVA_2026_" & c.n, strFile)
       Assert.Equal({c.w}, Pagine(strFile))
     Next
@@ -130,14 +126,14 @@ Public Class ReceiptPrintTests
     AddInviata(3, 2001, "I", "000009")
     ApriSel("F", 0, 2)
     Ricevuta(strRic, False, False)
-    Assert.Equal({Prot & "000007", strRic, "R"}, {Col(1, "di_prottel"), Col(1, "di_rictel"), Col(1, "di_statustel")})
-    Assert.Equal(Prot & "000009", Col(3, "di_prottel"))
+    Assert.Equal({Prot & "000007", strRic, "R"}, {Stored("di_prottel", 1), Stored("di_rictel", 1), Stored("di_statustel", 1)})
+    Assert.Equal(Prot & "000009", Stored("di_prottel", 3))
     Assert.False(oApp.Said("rinumerare"))
     Ricevuta(strRic, True, False, "99999999999999999")
     Assert.True(oApp.Said("rinumerare"))
-    Assert.Equal("99999999999999999000001", Col(1, "di_prottel"))
-    Assert.Equal("99999999999999999000002", Col(3, "di_prottel"))
-    Assert.Equal({"26010100000000000000005", "I"}, {Col(2, "di_prottel"), Col(2, "di_statustel")})
+    Assert.Equal("99999999999999999000001", Stored("di_prottel", 1))
+    Assert.Equal("99999999999999999000002", Stored("di_prottel", 3))
+    Assert.Equal({"26010100000000000000005", "I"}, {Stored("di_prottel", 2), Stored("di_statustel", 2)})
   End Sub
 
   <Fact>
@@ -153,7 +149,7 @@ Public Class ReceiptPrintTests
     frm.tlbAssegnaricevuta.PerformClick()
     Assert.True(oApp.Said("'non generato'"))
     Assert.False(bShown)
-    Assert.Equal({"I", "N"}, {Col(1, "di_statustel"), Col(2, "di_statustel")})
+    Assert.Equal({"I", "N"}, {Stored("di_statustel", 1), Stored("di_statustel", 2)})
     frm.grvDich.SetRowCellValue(1, "xx_seleziona", "N")
     frm.tlbAssegnaricevuta.PerformClick()
     Assert.True(bShown)
@@ -178,7 +174,7 @@ Public Class ReceiptPrintTests
     Assert.Equal("aperto", strDopoOk)
     Assert.True(oApp.Said("File non trovato."))
     Assert.Equal("", strDopoFile)
-    Assert.Equal("I", Col(1, "di_statustel"))
+    Assert.Equal("I", Stored("di_statustel", 1))
   End Sub
 
   <Fact>
@@ -234,11 +230,11 @@ Public Class ReceiptPrintTests
     Ricevuta(strTxt, False, True)
     Assert.True(oApp.Said("non è un PDF, per cui non sarà spezzato"), String.Join("|", oApp.Messages))
     Assert.False(oApp.Said("non compatibile"))
-    Assert.Equal({strTxt, strTxt}, {Col(1, "di_rictel"), Col(2, "di_rictel")})
+    Assert.Equal({strTxt, strTxt}, {Stored("di_rictel", 1), Stored("di_rictel", 2)})
     oApp.Messages.Clear()
     Ricevuta(strBad, False, True)
     Assert.True(oApp.Said("non compatibile con l'operazione di spezzettamento"), String.Join("|", oApp.Messages))
-    Assert.Equal({strBad, strBad}, {Col(1, "di_rictel"), Col(2, "di_rictel")})
+    Assert.Equal({strBad, strBad}, {Stored("di_rictel", 1), Stored("di_rictel", 2)})
     Assert.True(oApp.Said("eseguita con successo"))
   End Sub
 
@@ -346,9 +342,9 @@ Public Class ReceiptPrintTests
     ApriSel("F", 0, 2)
     Stampa(frm.tlbStampante, {4})
     For Each n In {1, 3}
-      Assert.Equal({"S", New Date(2026, 6, 20), New Date(2026, 6, 30)}, {Col(n, "di_revocata"), Col(n, "di_datarevoca"), Col(n, "di_datascad")})
+      Assert.Equal({"S", New Date(2026, 6, 20), New Date(2026, 6, 30)}, {Stored("di_revocata", n), Stored("di_datarevoca", n), Stored("di_datascad", n)})
     Next
-    Assert.Equal({"N", New Date(2026, 12, 31)}, {Col(2, "di_revocata"), Col(2, "di_datascad")})
+    Assert.Equal({"N", New Date(2026, 12, 31)}, {Stored("di_revocata", 2), Stored("di_datascad", 2)})
     Assert.Equal({"S", "N", "S"}, Enumerable.Range(0, 3).Select(Function(i) frm.grvDich.GetRowCellValue(i, "xx_seleziona")))
     Assert.Equal("S", frm.grvDich.GetRowCellValue(0, "di_revocata"))
     Assert.Contains("{ttdichint.instid} = " & frm.oCleGedi.lInstidTTDichint & " AND {ttdichint.di_revocata} = 'S'", HostLog())

@@ -75,6 +75,11 @@ Public Module TestHost
     Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0)(0))
   End Function
 
+  ''' <summary>A column of the stored supplier declaration of the year with that number.</summary>
+  Public Function Stored(ByVal strCol As String, ByVal nNumero As Integer) As Object
+    Return Scalar("SELECT " & strCol & " FROM dichint WHERE di_tipo = 'F' AND di_anno = @p0 AND di_numero = @p1", Anno, nNumero)
+  End Function
+
   ''' <summary>FRMDIGEDI created by name, Init and shown, as Host.exe does.</summary>
   Public Function OpenMain(ByVal oApp As TestApp, Optional ByVal oParam As CLE__CLDP = Nothing) As FRMDIGEDI
     Dim frm As FRMDIGEDI = CType(HostMain.OpenModule(HostMain.CreateMenu(oApp), oParam), FRMDIGEDI)
